@@ -1213,6 +1213,7 @@ Module Calcul
         Dim Ssol, Qu As Double
         ' For comb(1, N_comb) = 1, the allowable pressure is raised by a third.
         If comb(1, N_comb) = 1 Then Qu = 4 * tol1 / 3 Else Qu = tol1
+        Call Contrainte_Sol_ELU(N_comb, Ssol, eA, eb)
         Select Case geom
             Case 1
                 Select Case choix

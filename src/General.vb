@@ -202,8 +202,19 @@ Module General
         lc1 = 0
         lc2 = 0
     End Sub
+    ''' <summary>
+    ''' Default materials: concrete fc 25 MPa with gamaB 1.5 and 2500 kg/m³ (dsb in MN/m³, as dss), steel
+    ''' fe 500 MPa with gamaS 1.15, first cracking case, 5 cm cover, and the soil pressure factor tol1.
+    ''' </summary>
     Public Sub Initialisation_Materiaux()
-
+        fc = 25
+        gamaB = 1.5
+        fe = 500
+        gamaS = 1.15
+        fis = 1
+        enr = 0.05
+        dsb = 0.025
+        tol1 = 1
     End Sub
     ''' <summary>
     ''' Writes the sample case over the current state. The loads set only column 1 of each row, so

@@ -446,7 +446,7 @@ Partial Class frmGeom
 		Me.ListMur.Items.AddRange(New Object() {"Voile en béton armé", "Voile en béton non armé", "Mur en brique", "Mur en moellon"})
 		Me.ListMur.Location = New System.Drawing.Point(16, 32)
 		Me.ListMur.Name = "ListMur"
-		Me.ListMur.Size = New System.Drawing.Size(154, 4)
+		Me.ListMur.Size = New System.Drawing.Size(154, 21)
 		Me.ListMur.TabIndex = 1
 		'
 		'GroupBox3

@@ -207,7 +207,7 @@ Public Class frmGeom
 		
 	End Sub
 	
-	Private Sub ChkPoteau_MouseUp(ByVal Button As Integer, ByVal Shift As Integer, ByVal X As Single, ByVal Y As Single)
+	Private Sub ChkPoteau_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chkPoteau.MouseUp
 		
 		If chkPoteau.CheckState = System.Windows.Forms.CheckState.Unchecked Then
 			textexpot.Text = ""
@@ -223,7 +223,7 @@ Public Class frmGeom
 		End If
 	End Sub
 	
-	Private Sub chkVoileExcentre_MouseUp(ByVal Button As Integer, ByVal Shift As Integer, ByVal X As Single, ByVal Y As Single)
+	Private Sub chkVoileExcentre_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chkVoileExcentre.MouseUp
 		
 		If chkVoileExcentre.CheckState = System.Windows.Forms.CheckState.Unchecked Then
 			Textex.Text = ""
@@ -235,7 +235,7 @@ Public Class frmGeom
 	End Sub
 	
 	
-	Private Sub ListMur_MouseUp(ByVal Button As Integer, ByVal Shift As Integer, ByVal X As Single, ByVal Y As Single)
+	Private Sub ListMur_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListMur.MouseUp
 		' Choosing any wall type zeroes the shared column data. Brick and rubble-stone types
 		' (indexes 2 and 3) also disable every starter-bar input. If nothing is selected, only the
 		' two radios are enabled.
@@ -291,15 +291,15 @@ Public Class frmGeom
 		End If
 	End Sub
 	
-	Private Sub rbtn1rang_MouseUp(ByVal Button As Integer, ByVal Shift As Integer, ByVal X As Single, ByVal Y As Single)
+	Private Sub rbtn1rang_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Rbtn1rang.MouseUp
 		If Rbtn1rang.Checked Then Rang = 1
 	End Sub
 	
-	Private Sub rbtn2rang_MouseUp(ByVal Button As Integer, ByVal Shift As Integer, ByVal X As Single, ByVal Y As Single)
+	Private Sub rbtn2rang_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Rbtn2rang.MouseUp
 		If Rbtn2rang.Checked Then Rang = 2
 	End Sub
 	
-	Private Sub rbtnAttenteNon_MouseUp(ByVal Button As Integer, ByVal Shift As Integer, ByVal X As Single, ByVal Y As Single)
+	Private Sub rbtnAttenteNon_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles RbtnAttenteNon.MouseUp
 		If RbtnAttenteNon.Checked Then
 			Attente = False
 			TextHavoile.Text = ""
@@ -319,7 +319,7 @@ Public Class frmGeom
 		End If
 	End Sub
 	
-	Private Sub rbtnAttenteOui_MouseUp(ByVal Button As Integer, ByVal Shift As Integer, ByVal X As Single, ByVal Y As Single)
+	Private Sub rbtnAttenteOui_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles RbtnAttenteOui.MouseUp
 		If RbtnAttenteOui.Checked Then
 			Attente = True
 			

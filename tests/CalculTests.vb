@@ -1,0 +1,42 @@
+Imports Xunit
+
+Public Class CalculTests
+
+    ''' <summary>
+    ''' The sample's column and centred loads with HA bars (frmAcier's defaults), on the materials of
+    ''' the general reset alone: the footing grows until the soil pressure holds.
+    ''' </summary>
+    <Fact>
+    Public Sub Sbael_dimensionne_la_semelle_sur_les_materiaux_par_defaut()
+        Mise_a_zero_generale()
+        Initialisation()
+        mty(1, 1) = 0 : mty(2, 1) = 0
+        Type_acier = 2 : espmin = 0.1 : espMax = 0.33 : angle1 = 135
+        Dim lire As Integer
+        Mise_a_zero_valeurs_de_calcul()
+        Sbael(lire)
+
+        Assert.Equal(0, lire)
+        Assert.Equal(1.95, a, 6)
+        Assert.Equal(1.75, b, 6)
+        Assert.Equal(0.35, h, 6)
+        Assert.InRange(smax, 0.3, q)
+        Assert.Equal(11, nbarA)
+        Assert.Equal(0.014, phiA, 6)
+    End Sub
+
+    <Fact>
+    Public Sub Des_cotes_imposees_trop_petites_arretent_le_calcul()
+        Mise_a_zero_generale()
+        Initialisation()
+        mty(1, 1) = 0
+        choix = 6 : aL = 1 : bL = 1
+        Dim lire As Integer
+        Using fermeur As New Fermeur
+            Sbael(lire)
+            Assert.Equal({"SEMELLE : module de calcul"}, fermeur.Titres)
+        End Using
+        Assert.Equal(1, lire)
+    End Sub
+
+End Class

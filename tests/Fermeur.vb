@@ -1,0 +1,31 @@
+Imports System.Collections.Generic
+Imports System.Linq
+
+''' <summary>
+''' Stands in for the user in front of a modal window (splash, message box): a timer of the test's
+''' thread closes each modal form that opens, and keeps its title.
+''' </summary>
+Friend Class Fermeur
+    Implements IDisposable
+
+    Public ReadOnly Titres As New List(Of String)
+    Private ReadOnly minuterie As New Timer With {.Interval = 200}
+
+    Public Sub New()
+        AddHandler minuterie.Tick, AddressOf Fermer
+        minuterie.Start()
+    End Sub
+
+    Private Sub Fermer(ByVal sender As Object, ByVal e As EventArgs)
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If frm.Modal Then
+                Titres.Add(frm.Text)
+                frm.Close()
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        minuterie.Dispose()
+    End Sub
+End Class

@@ -1,0 +1,85 @@
+Imports System.Reflection
+Imports Xunit
+
+Public Class FormesTests
+
+    ''' <summary>
+    ''' Raises the control's MouseUp as a click of the left button does.
+    ''' </summary>
+    Private Shared Sub Relacher(ByVal controle As Control)
+        GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic).
+            Invoke(controle, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub Les_charges_montrent_l_exemple_et_OK_ecrit_une_combinaison()
+        Mise_a_zero_generale()
+        Initialisation()
+        Using frm As New frmCharge
+            frm.Show()
+            Assert.Equal(Format(1.17, "0.###"), frm.TextN1.Text)
+            Assert.Equal(Format(0.13, "0.###"), frm.TextMy1.Text)
+            Assert.Equal(Format(0.86, "0.###"), frm.TextN2.Text)
+            frm.Nud1.Value = 2
+            Assert.Equal("0", frm.TextN1.Text)
+            frm.TextN1.Text = Format(1.5, "0.###")
+            frm.TextMx2.Text = Format(-0.1, "0.###")
+            frm.ChkELU.Checked = True
+            frm.BtnOK.PerformClick()
+        End Using
+        Assert.Equal(1.17, p(1, 1))
+        Assert.Equal(1.5, p(1, 2))
+        Assert.Equal(-0.1, mx(2, 2))
+        Assert.Equal(1.0, comb(1, 2))
+        Assert.Equal(0.0, comb(2, 2))
+    End Sub
+
+    <Fact>
+    Public Sub Annuler_laisse_les_charges()
+        Mise_a_zero_generale()
+        Initialisation()
+        Using frm As New frmCharge
+            frm.Show()
+            frm.TextN1.Text = "2"
+            frm.Nud1.Value = 3
+            frm.BtnAnnul.PerformClick()
+        End Using
+        Assert.Equal(1.17, p(1, 1))
+        Assert.Equal(0.0, p(1, 3))
+    End Sub
+
+    ''' <summary>
+    ''' A strip footing under a reinforced wall, with starter bars chosen in Dispositions
+    ''' géométriques, then sized by Calcul with HA bars.
+    ''' </summary>
+    <Fact>
+    Public Sub Le_voile_et_ses_attentes_se_choisissent_a_la_souris()
+        Mise_a_zero_generale()
+        Initialisation()
+        geom = 2
+        Using frm As New frmGeom
+            frm.Show()
+            frm.ListMur.SelectedIndex = 0
+            Relacher(frm.ListMur)
+            frm.RbtnAttenteOui.Checked = True
+            Relacher(frm.RbtnAttenteOui)
+            frm.TextLvoile.Text = "20"
+            frm.BtnOK.PerformClick()
+        End Using
+        Assert.Equal(1, Voile)
+        Assert.True(Attente)
+        Assert.Equal(0.008, HAvoile, 6)
+        Assert.Equal(0.4, espvoile, 6)
+        Assert.Equal(1, Rang)
+        Assert.Equal(0.2, Lvoile, 6)
+
+        p(1, 1) = 0.3 : mty(1, 1) = 0 : p(2, 1) = 0.2 : mty(2, 1) = 0
+        Type_acier = 2 : espmin = 0.1 : espMax = 0.33 : angle1 = 135
+        Dim lire As Integer
+        Sbael(lire)
+        Assert.Equal(0, lire)
+        Assert.InRange(smax, 0.2, q)
+        Assert.True(lc > 0)
+    End Sub
+
+End Class

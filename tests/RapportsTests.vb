@@ -1,0 +1,79 @@
+Imports System.IO
+Imports NPOI.HSSF.UserModel
+Imports Xunit
+
+''' <summary>
+''' The Word reports are read from the file that the Word stand-in writes in the working folder, the
+''' Métré from the workbook that the Excel stand-in saves.
+''' </summary>
+Public Class RapportsTests
+
+    Private Shared Sub Calculer()
+        Mise_a_zero_generale()
+        Initialisation()
+        mty(1, 1) = 0 : mty(2, 1) = 0
+        Type_acier = 2 : espmin = 0.1 : espMax = 0.33 : angle1 = 135
+        Dim lire As Integer
+        Sbael(lire)
+    End Sub
+
+    Private Shared Function Document() As String()
+        Dim dernier As String = New DirectoryInfo(Directory.GetCurrentDirectory()).GetFiles("Document*.txt").
+            OrderBy(Function(f) f.LastWriteTimeUtc).Last().FullName
+        Return File.ReadAllLines(dernier)
+    End Function
+
+    <Fact>
+    Public Sub La_note_de_calcul_donne_les_dimensions_trouvees()
+        Calculer()
+        Note_de_calcul()
+        Dim note() As String = Document()
+        Assert.Contains("I - Etat Limite Ultime de Résistance :", note)
+        Assert.Contains(" Semelle rectangulaire de dimension " & Format(1.95, "#0.00") & " m x" & Format(1.75, "#0.00") & " m", note)
+        Assert.Contains(" hauteur : " & Format(0.35, "#0.00") & " m", note)
+    End Sub
+
+    <Fact>
+    Public Sub Le_resume_liste_les_combinaisons()
+        Mise_a_zero_generale()
+        Initialisation()
+        Note_Constructive()
+        Dim lignes() As String = Document()
+        Assert.Equal("Combinaison n°1", lignes(Array.IndexOf(lignes, "3-1 - A l'ELU") + 2))
+        Assert.Contains("N= " & 1.17 & " Mx= 0 My= " & 0.13 & " Hx=0 Hy=0", lignes)
+        Assert.Contains("N= " & 0.86 & " Mx= 0 My= " & 0.09 & " Hx=0 Hy=0", lignes)
+    End Sub
+
+    ''' <summary>
+    ''' The program opens ..\debug\Métré Semelle.xls from its start folder bin\debug.
+    ''' </summary>
+    <Fact>
+    Public Sub Le_metre_remplit_le_classeur()
+        Dim dossier As String = Path.Combine(Path.GetTempPath(), "semelle", "debug")
+        Dim classeur As String = Path.Combine(dossier, "Métré Semelle.xls")
+        Directory.CreateDirectory(dossier)
+        File.Copy(Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "src", "Métré Semelle.xls"), classeur, True)
+        Dim ici As String = Directory.GetCurrentDirectory()
+        Calculer()
+        Try
+            Directory.SetCurrentDirectory(dossier)
+            Affichage_Resultats_Excel()
+        Finally
+            Directory.SetCurrentDirectory(ici)
+        End Try
+
+        Dim feuille As NPOI.SS.UserModel.ISheet
+        Using flux As FileStream = File.OpenRead(classeur)
+            feuille = New HSSFWorkbook(flux).GetSheet("1")
+        End Using
+        Dim cellule = Function(ligne As Integer, colonne As Integer) feuille.GetRow(ligne - 1).GetCell(colonne - 1).ToString()
+        Assert.Equal("Volume de béton (m³)", cellule(10, 2))
+        Assert.Equal(Format(1.95 * 1.75 * 0.35, "#0.00"), cellule(11, 2))
+        Assert.Equal("Pour 3 semelles", cellule(12, 1))
+        Assert.Equal(Format(3 * 1.95 * 1.75 * 0.35, "#0.00"), cellule(12, 2))
+        Assert.Equal("HA 14", cellule(15, 7))
+        Assert.Equal(Format(2 * 11 * lc, "#0.00"), cellule(16, 7))
+        Assert.NotEqual(Format(0, "#0.00"), cellule(19, 13))
+    End Sub
+
+End Class
