@@ -3,13 +3,15 @@ Imports System.Linq
 
 ''' <summary>
 ''' Stands in for the user in front of a modal window (splash, message box): a timer of the test's
-''' thread closes each modal form that opens, and keeps its title.
+''' thread answers each modal form that opens with its default button, or closes it, and keeps its
+''' title.
 ''' </summary>
 Friend Class Fermeur
     Implements IDisposable
 
     Public ReadOnly Titres As New List(Of String)
     Private ReadOnly minuterie As New Timer With {.Interval = 200}
+    Private ReadOnly vues As New HashSet(Of Form)
 
     Public Sub New()
         AddHandler minuterie.Tick, AddressOf Fermer
@@ -18,9 +20,9 @@ Friend Class Fermeur
 
     Private Sub Fermer(ByVal sender As Object, ByVal e As EventArgs)
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If frm.Modal Then
+            If frm.Modal AndAlso vues.Add(frm) Then
                 Titres.Add(frm.Text)
-                frm.Close()
+                If frm.AcceptButton Is Nothing Then frm.Close() Else frm.AcceptButton.PerformClick()
             End If
         Next
     End Sub

@@ -37,4 +37,47 @@ Public Class FichierTests
         Assert.Equal(0.008, HAvoile)
     End Sub
 
+    <Fact>
+    Public Sub Une_section_inconnue_arrete_la_lecture()
+        l_strFileName = Path.Combine(Path.GetTempPath(), "Inconnu.txt")
+        File.WriteAllLines(l_strFileName, {"Semelle béton armé", "Poteaux", "1 2 3"})
+        Dim ok As Boolean
+        Lecture_fichier(ok)
+        Assert.False(ok)
+    End Sub
+
+    ''' <summary>
+    ''' Fichier > Enregistrer writes ..\data\(affaire).txt from the start folder, and refuses an
+    ''' empty affaire name; Nouveau projet asks the two names, then clears the project.
+    ''' </summary>
+    <Fact>
+    Public Sub Le_menu_Fichier_enregistre_et_remet_a_zero()
+        Dim racine As String = Path.Combine(Path.GetTempPath(), "semelle_menu")
+        Directory.CreateDirectory(Path.Combine(racine, "debug"))
+        Directory.CreateDirectory(Path.Combine(racine, "data"))
+        File.Delete(Path.Combine(racine, "data", "Exemple 1.txt"))
+        Dim ici As String = Directory.GetCurrentDirectory()
+        Try
+            Directory.SetCurrentDirectory(Path.Combine(racine, "debug"))
+            Using fermeur As New Fermeur, frm As New FrmIndex
+                frm.Show()
+                frm.EnregistrerLeProjetToolStripMenuItem.PerformClick()
+                Assert.True(File.Exists(Path.Combine(racine, "data", "Exemple 1.txt")))
+
+                fermeur.Titres.Clear()
+                frm.NouveauProjetToolStripMenuItem.PerformClick()
+                Assert.Equal({"Semelle béton armé", "Semelle béton armé"}, fermeur.Titres)
+                Assert.Equal("", nomaffaire)
+                Assert.Equal(0.0, p(1, 1))
+                Assert.Equal(25, fc)
+
+                fermeur.Titres.Clear()
+                frm.EnregistrerLeProjetToolStripMenuItem.PerformClick()
+                Assert.Equal({frm.Text}, fermeur.Titres)
+            End Using
+        Finally
+            Directory.SetCurrentDirectory(ici)
+        End Try
+    End Sub
+
 End Class

@@ -48,6 +48,37 @@ Public Class FormesTests
         Assert.Equal(0.0, p(1, 3))
     End Sub
 
+    <Fact>
+    Public Sub Les_hypotheses_s_ecrivent_sur_OK()
+        Mise_a_zero_generale()
+        Initialisation()
+        Using hypo As New FrmHypo, beton As New frmBeton, acier As New frmAcier, sol As New frmSol
+            hypo.Show() : beton.Show() : acier.Show() : sol.Show()
+            Assert.Equal("S6", hypo.Textnom.Text)
+            Assert.Equal("25", beton.TextFc.Text)
+            hypo.Textnsem.Text = "5"
+            hypo.BtnOK.PerformClick()
+            beton.TextFc.Text = "30"
+            beton.Rbtn3cm.Checked = True
+            beton.BtnOK.PerformClick()
+            acier.RbtnHA.Checked = True
+            Relacher(acier.RbtnHA)
+            acier.BtnOK.PerformClick()
+            sol.BtnOK.PerformClick()
+            Assert.False(sol.IsDisposed)
+            sol.Textelu.Text = Format(1.35, "0.00")
+            sol.BtnOK.PerformClick()
+            Assert.True(sol.IsDisposed)
+        End Using
+        Assert.Equal(5, nsem)
+        Assert.Equal(30, fc)
+        Assert.Equal(0.03, enr)
+        Assert.Equal(2, Type_acier)
+        Assert.Equal(0.1, espmin, 6)
+        Assert.Equal(0.33, espMax, 6)
+        Assert.Equal(1.35, ELU, 6)
+    End Sub
+
     ''' <summary>
     ''' A strip footing under a reinforced wall, with starter bars chosen in Dispositions
     ''' géométriques, then sized by Calcul with HA bars.

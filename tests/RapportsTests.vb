@@ -45,6 +45,33 @@ Public Class RapportsTests
     End Sub
 
     ''' <summary>
+    ''' The sample as it stands, welded mesh: Sbael's four questions are answered Yes.
+    ''' </summary>
+    <Fact>
+    Public Sub Le_dessin_trace_la_semelle()
+        Mise_a_zero_generale()
+        Initialisation()
+        Dim lire As Integer
+        Using fermeur As New Fermeur
+            Sbael(lire)
+            Assert.Equal(4, fermeur.Titres.Count)
+        End Using
+        Assert.Equal(0, lire)
+        Assert.Equal(2, nbLit)
+        Using frm As New frmDessin, image As New Bitmap(826, 485)
+            frm.Show()
+            frm.DrawToBitmap(image, New Rectangle(0, 0, 826, 485))
+            Dim noirs As Integer = 0
+            For x As Integer = 0 To image.Width - 1 Step 2
+                For y As Integer = 0 To image.Height - 1 Step 2
+                    If image.GetPixel(x, y).GetBrightness() < 0.3 Then noirs += 1
+                Next
+            Next
+            Assert.True(noirs > 500, noirs.ToString())
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' The program opens ..\debug\Métré Semelle.xls from its start folder bin\debug.
     ''' </summary>
     <Fact>
