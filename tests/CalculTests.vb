@@ -3,15 +3,12 @@ Imports Xunit
 Public Class CalculTests
 
     ''' <summary>
-    ''' The sample's column and centred loads with HA bars (frmAcier's defaults), on the materials of
-    ''' the general reset alone: the footing grows until the soil pressure holds.
+    ''' The sample's column and centred loads with HA bars, on the materials of the general reset
+    ''' alone: the footing grows until the soil pressure holds.
     ''' </summary>
     <Fact>
     Public Sub Sbael_dimensionne_la_semelle_sur_les_materiaux_par_defaut()
-        Mise_a_zero_generale()
-        Initialisation()
-        mty(1, 1) = 0 : mty(2, 1) = 0
-        Type_acier = 2 : espmin = 0.1 : espMax = 0.33 : angle1 = 135
+        Exemple_HA_centre()
         Dim lire As Integer
         Mise_a_zero_valeurs_de_calcul()
         Sbael(lire)
@@ -27,8 +24,7 @@ Public Class CalculTests
 
     <Fact>
     Public Sub Des_cotes_imposees_trop_petites_arretent_le_calcul()
-        Mise_a_zero_generale()
-        Initialisation()
+        Exemple()
         mty(1, 1) = 0
         choix = 6 : aL = 1 : bL = 1
         Dim lire As Integer

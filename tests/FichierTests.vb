@@ -8,8 +8,7 @@ Public Class FichierTests
 
     <Fact>
     Public Sub Enregistrer_puis_ouvrir_rend_le_projet()
-        Mise_a_zero_generale()
-        Initialisation()
+        Exemple()
         nomaffaire = "Essai" : ingenieur = "BAEL"
         q = 0.42 : p(2, 3) = 0.5 : mty(1, 1) = -0.13 : Hy(2, 4) = 0.02
         Tass = True : EM(16) = 12.5 : z(16) = 3

@@ -13,8 +13,7 @@ Public Class FormesTests
 
     <Fact>
     Public Sub Les_charges_montrent_l_exemple_et_OK_ecrit_une_combinaison()
-        Mise_a_zero_generale()
-        Initialisation()
+        Exemple()
         Using frm As New frmCharge
             frm.Show()
             Assert.Equal(Format(1.17, "0.###"), frm.TextN1.Text)
@@ -36,8 +35,7 @@ Public Class FormesTests
 
     <Fact>
     Public Sub Annuler_laisse_les_charges()
-        Mise_a_zero_generale()
-        Initialisation()
+        Exemple()
         Using frm As New frmCharge
             frm.Show()
             frm.TextN1.Text = "2"
@@ -50,8 +48,7 @@ Public Class FormesTests
 
     <Fact>
     Public Sub Les_hypotheses_s_ecrivent_sur_OK()
-        Mise_a_zero_generale()
-        Initialisation()
+        Exemple()
         Using hypo As New FrmHypo, beton As New frmBeton, acier As New frmAcier, sol As New frmSol
             hypo.Show() : beton.Show() : acier.Show() : sol.Show()
             Assert.Equal("S6", hypo.Textnom.Text)
@@ -85,8 +82,7 @@ Public Class FormesTests
     ''' </summary>
     <Fact>
     Public Sub Le_voile_et_ses_attentes_se_choisissent_a_la_souris()
-        Mise_a_zero_generale()
-        Initialisation()
+        Exemple()
         geom = 2
         Using frm As New frmGeom
             frm.Show()
@@ -105,7 +101,7 @@ Public Class FormesTests
         Assert.Equal(0.2, Lvoile, 6)
 
         p(1, 1) = 0.3 : mty(1, 1) = 0 : p(2, 1) = 0.2 : mty(2, 1) = 0
-        Type_acier = 2 : espmin = 0.1 : espMax = 0.33 : angle1 = 135
+        Type_acier = 2 : espmin = 0.1 : espMax = 0.33
         Dim lire As Integer
         Sbael(lire)
         Assert.Equal(0, lire)

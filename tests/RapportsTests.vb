@@ -9,10 +9,7 @@ Imports Xunit
 Public Class RapportsTests
 
     Private Shared Sub Calculer()
-        Mise_a_zero_generale()
-        Initialisation()
-        mty(1, 1) = 0 : mty(2, 1) = 0
-        Type_acier = 2 : espmin = 0.1 : espMax = 0.33 : angle1 = 135
+        Exemple_HA_centre()
         Dim lire As Integer
         Sbael(lire)
     End Sub
@@ -35,8 +32,7 @@ Public Class RapportsTests
 
     <Fact>
     Public Sub Le_resume_liste_les_combinaisons()
-        Mise_a_zero_generale()
-        Initialisation()
+        Exemple()
         Note_Constructive()
         Dim lignes() As String = Document()
         Assert.Equal("Combinaison n°1", lignes(Array.IndexOf(lignes, "3-1 - A l'ELU") + 2))
@@ -45,16 +41,16 @@ Public Class RapportsTests
     End Sub
 
     ''' <summary>
-    ''' The sample as it stands, welded mesh: Sbael's four questions are answered Yes.
+    ''' The sample's welded mesh under its centred loads: Sbael's question on two layers is answered Yes.
     ''' </summary>
     <Fact>
     Public Sub Le_dessin_trace_la_semelle()
-        Mise_a_zero_generale()
-        Initialisation()
+        Exemple()
+        mty(1, 1) = 0 : mty(2, 1) = 0
         Dim lire As Integer
         Using fermeur As New Fermeur
             Sbael(lire)
-            Assert.Equal(4, fermeur.Titres.Count)
+            Assert.Equal({"Module de calcul"}, fermeur.Titres)
         End Using
         Assert.Equal(0, lire)
         Assert.Equal(2, nbLit)
