@@ -19,12 +19,19 @@ Public Class frmCharge
         Return New TextBox() {TextN2, TextMx2, TextMy2, TextHx2, TextHy2}
     End Function
 
+    ''' <summary>
+    ''' The copies of N, Mx, My, Hx and Hy, in the order of the boxes of a row.
+    ''' </summary>
+    Private Function Valeurs() As Double()(,)
+        Return New Double()(,) {cp, cmx, cmy, cHx, cHy}
+    End Function
+
     Private Sub Affichage()
         Dim ligne, k As Integer
-        Dim valeurs()(,) As Double = {cp, cmx, cmy, cHx, cHy}
         For ligne = 1 To 2
+            Dim boite() As TextBox = Boites(ligne)
             For k = 0 To 4
-                Boites(ligne)(k).Text = Format(valeurs(k)(ligne, Numero), "0.###")
+                boite(k).Text = Format(Valeurs()(k)(ligne, Numero), "0.###")
             Next k
         Next ligne
         ChkELU.Checked = (ccomb(1, Numero) = 1)
@@ -36,11 +43,11 @@ Public Class frmCharge
     ''' </summary>
     Private Sub Lecture()
         Dim ligne, k As Integer
-        Dim valeurs()(,) As Double = {cp, cmx, cmy, cHx, cHy}
         For ligne = 1 To 2
+            Dim boite() As TextBox = Boites(ligne)
             For k = 0 To 4
-                If Boites(ligne)(k).Text = "" Then Boites(ligne)(k).Text = "0"
-                valeurs(k)(ligne, Numero) = CDbl(Boites(ligne)(k).Text)
+                If boite(k).Text = "" Then boite(k).Text = "0"
+                Valeurs()(k)(ligne, Numero) = CDbl(boite(k).Text)
             Next k
         Next ligne
         ccomb(1, Numero) = If(ChkELU.Checked, 1, 0)

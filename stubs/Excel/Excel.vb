@@ -78,10 +78,7 @@ Public Class Range
         Me.cellule = cellule
     End Sub
 
-    Public Property Value As Object
-        Get
-            Return cellule.ToString()
-        End Get
+    Public WriteOnly Property Value As Object
         Set(ByVal valeur As Object)
             cellule.SetCellValue(CStr(valeur))
         End Set
