@@ -37,14 +37,9 @@ End Enum
 
 Public Class Application
     Public ReadOnly Property Documents As New Documents
-    Private mVisible As Boolean
 
-    Public Property Visible As Boolean
-        Get
-            Return mVisible
-        End Get
+    Public WriteOnly Property Visible As Boolean
         Set(ByVal value As Boolean)
-            mVisible = value
             If value Then
                 For Each doc As Document In Documents.Liste
                     doc.Ecrire()
@@ -182,15 +177,20 @@ Public Class TabStops
     End Sub
 End Class
 
-Public Class Borders
-    Private ReadOnly liste As New Dictionary(Of WdBorderType, Border)
+''' <summary>A collection whose members are made the first time they are asked for.</summary>
+Public Class ParIndex(Of TIndex, T As New)
+    Friend ReadOnly Liste As New SortedDictionary(Of TIndex, T)
 
-    Default Public ReadOnly Property Item(ByVal Index As WdBorderType) As Border
+    Default Public ReadOnly Property Item(ByVal Index As TIndex) As T
         Get
-            If Not liste.ContainsKey(Index) Then liste(Index) = New Border
-            Return liste(Index)
+            If Not Liste.ContainsKey(Index) Then Liste(Index) = New T
+            Return Liste(Index)
         End Get
     End Property
+End Class
+
+Public Class Borders
+    Inherits ParIndex(Of WdBorderType, Border)
 End Class
 
 Public Class Border
@@ -215,14 +215,7 @@ Public Class Section
 End Class
 
 Public Class HeadersFooters
-    Friend ReadOnly Liste As New SortedDictionary(Of WdHeaderFooterIndex, HeaderFooter)
-
-    Default Public ReadOnly Property Item(ByVal Index As WdHeaderFooterIndex) As HeaderFooter
-        Get
-            If Not Liste.ContainsKey(Index) Then Liste(Index) = New HeaderFooter
-            Return Liste(Index)
-        End Get
-    End Property
+    Inherits ParIndex(Of WdHeaderFooterIndex, HeaderFooter)
 End Class
 
 Public Class HeaderFooter
