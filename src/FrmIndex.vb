@@ -79,6 +79,8 @@ Public Class FrmIndex
 
     Private Sub NouveauProjetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NouveauProjetToolStripMenuItem.Click
         Dim entree, titre, defaut As String
+        ' The reset runs before the two names are entered, so the new project keeps them.
+        Mise_a_zero_generale()
         'Champs des variables
         entree = "Validez le nom de l'affaire"
         titre = "Semelle béton armé"
@@ -88,9 +90,6 @@ Public Class FrmIndex
         entree = "Indiquez le nom du projeteur"
         defaut = "Bael 99"
         ingenieur = InputBox(entree, titre, defaut)
-
-        ' The reset runs after the two names have been entered.
-        Mise_a_zero_generale()
     End Sub
 
     Private Sub OuvrirUnProjetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OuvrirUnProjetToolStripMenuItem.Click

@@ -204,7 +204,8 @@ Module General
     End Sub
     ''' <summary>
     ''' Default materials: concrete fc 25 MPa with gamaB 1.5 and 2500 kg/m³ (dsb in MN/m³, as dss), steel
-    ''' fe 500 MPa with gamaS 1.15, first cracking case, 5 cm cover, and the soil pressure factor tol1.
+    ''' fe 500 MPa with gamaS 1.15, first cracking case, 5 cm cover, the soil pressure factor tol1, and
+    ''' the mandrel radius rm of the hooks, 5.5 bar diameters (CCTG 65 for HA bars).
     ''' </summary>
     Public Sub Initialisation_Materiaux()
         fc = 25
@@ -215,6 +216,7 @@ Module General
         enr = 0.05
         dsb = 0.025
         tol1 = 1
+        rm = 5.5
     End Sub
     ''' <summary>
     ''' Writes the sample case over the current state. The loads set only column 1 of each row, so

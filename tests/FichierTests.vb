@@ -47,7 +47,7 @@ Public Class FichierTests
 
     ''' <summary>
     ''' Fichier > Enregistrer writes ..\data\(affaire).txt from the start folder, and refuses an
-    ''' empty affaire name; Nouveau projet asks the two names, then clears the project.
+    ''' empty affaire name; Nouveau projet clears the project, then asks its two names.
     ''' </summary>
     <Fact>
     Public Sub Le_menu_Fichier_enregistre_et_remet_a_zero()
@@ -66,10 +66,12 @@ Public Class FichierTests
                 fermeur.Titres.Clear()
                 frm.NouveauProjetToolStripMenuItem.PerformClick()
                 Assert.Equal({"Semelle béton armé", "Semelle béton armé"}, fermeur.Titres)
-                Assert.Equal("", nomaffaire)
+                Assert.Equal("Exemple 1", nomaffaire)
+                Assert.Equal("Bael 99", ingenieur)
                 Assert.Equal(0.0, p(1, 1))
                 Assert.Equal(25, fc)
 
+                nomaffaire = ""
                 fermeur.Titres.Clear()
                 frm.EnregistrerLeProjetToolStripMenuItem.PerformClick()
                 Assert.Equal({frm.Text}, fermeur.Titres)

@@ -54,6 +54,27 @@ Public Class RapportsTests
         End Using
         Assert.Equal(0, lire)
         Assert.Equal(2, nbLit)
+        Dessiner()
+    End Sub
+
+    ''' <summary>
+    ''' HA bars with hooks each way, under a 0,5 x 0,5 m column with 12 HA 14 starter bars: the hooks
+    ''' are drawn on the mandrel radius.
+    ''' </summary>
+    <Fact>
+    Public Sub Le_dessin_trace_les_crochets_des_barres_HA()
+        Exemple_HA_centre()
+        pa = 0.5 : pb = 0.5 : nbag = 4 : nbap = 4 : Ha = 0.014
+        p(1, 1) = 0.9 : p(2, 1) = 0.65
+        Dim lire As Integer
+        Sbael(lire)
+        Assert.Equal(0, lire)
+        Assert.Equal(1, Icrochet)
+        Assert.True(ilA > a - 2 * enr, ilA.ToString())
+        Dessiner()
+    End Sub
+
+    Private Shared Sub Dessiner()
         Using frm As New frmDessin, image As New Bitmap(826, 485)
             frm.Show()
             frm.DrawToBitmap(image, New Rectangle(0, 0, 826, 485))
