@@ -300,10 +300,9 @@ Module Dispo_constructives
 
         j = 1
         ' Row 1 of p, mx, mty, Hx and Hy holds the ELU combinations and row 2 the ELS ones.
-        ' Columns are read from 1 up to the first one whose N is exactly 0, so the array needs
-        ' such a zero after the last combination, and a zero N in the middle hides every
-        ' combination after it.
-        Do While General.p(1, j) <> 0.0 'Tant que pas de combinaison nulle
+        ' Columns are read from 1 up to the first one whose N is exactly 0, or up to the last
+        ' column, 4; a zero N in the middle hides every combination after it.
+        Do While j <= 4 AndAlso General.p(1, j) <> 0.0 'Tant que pas de combinaison nulle
             'Charger les combinaisons dans le document
             General.msg = "Combinaison n°" & j
             Affichage(General.msg)
@@ -328,7 +327,7 @@ Module Dispo_constructives
             Affichage(General.msg)
         Else
             j = 1
-            Do While General.p(2, j) <> 0.0 'Tant que pas de combinaison nulle
+            Do While j <= 4 AndAlso General.p(2, j) <> 0.0 'Tant que pas de combinaison nulle
                 'Charger les combinaisons dans le document
                 General.msg = "Combinaison n°" & j
                 Affichage(General.msg)

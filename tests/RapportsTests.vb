@@ -30,12 +30,22 @@ Public Class RapportsTests
         Assert.Contains(" hauteur : " & Format(0.35, "#0.00") & " m", note)
     End Sub
 
+    ''' <summary>
+    ''' The sample's loads, then combinations 2 to 4 at both states: p has no column after the fourth.
+    ''' </summary>
     <Fact>
-    Public Sub Le_resume_liste_les_combinaisons()
+    Public Sub Le_resume_liste_les_quatre_combinaisons()
         Exemple()
+        For j As Integer = 2 To 4
+            p(1, j) = j : p(2, j) = j / 2
+        Next
         Note_Constructive()
         Dim lignes() As String = Document()
-        Assert.Equal("Combinaison n°1", lignes(Array.IndexOf(lignes, "3-1 - A l'ELU") + 2))
+        Dim elu As Integer = Array.IndexOf(lignes, "3-1 - A l'ELU"), els As Integer = Array.IndexOf(lignes, "3-2 - A l'ELS")
+        Dim numeros = Function(debut As Integer, fin As Integer) lignes.Skip(debut).Take(fin - debut).Where(Function(l) l.StartsWith("Combinaison n°"))
+        Dim quatre() As String = {"Combinaison n°1", "Combinaison n°2", "Combinaison n°3", "Combinaison n°4"}
+        Assert.Equal(quatre, numeros(elu, els))
+        Assert.Equal(quatre, numeros(els, lignes.Length))
         Assert.Contains("N= " & 1.17 & " Mx= 0 My= " & 0.13 & " Hx=0 Hy=0", lignes)
         Assert.Contains("N= " & 0.86 & " Mx= 0 My= " & 0.09 & " Hx=0 Hy=0", lignes)
     End Sub
