@@ -231,11 +231,11 @@ Module Resultat_Excel
         utot = 0
 
         ' The four calls add into the same slots, so two bar sets of equal diameter share one
-        ' column; every set uses the same bar length lc.
-        Longueur_poids(General.lc, General.nbarA, General.phiA, xl, pHA)
-        Longueur_poids(General.lc, General.nbarAh, General.phiAh, xl, pHA)
-        Longueur_poids(General.lc, General.nbarB, General.phib, xl, pHA)
-        Longueur_poids(General.lc, General.nbarBh, General.phiBh, xl, pHA)
+        ' column; each set uses its own bar length from Calcul.
+        Longueur_poids(General.ilA, General.nbarA, General.phiA, xl, pHA)
+        Longueur_poids(General.ilAh, General.nbarAh, General.phiAh, xl, pHA)
+        Longueur_poids(General.ilB, General.nbarB, General.phib, xl, pHA)
+        Longueur_poids(General.ilBh, General.nbarBh, General.phiBh, xl, pHA)
 
         For i = 1 To 10
             ' poids total des aciers pour une semelle

@@ -126,7 +126,8 @@ Public Class RapportsTests
         Assert.Equal("Pour 3 semelles", cellule(12, 1))
         Assert.Equal(Format(3 * 1.95 * 1.75 * 0.35, "#0.00"), cellule(12, 2))
         Assert.Equal("HA 14", cellule(15, 7))
-        Assert.Equal(Format(2 * 11 * lc, "#0.00"), cellule(16, 7))
+        Assert.Equal(phiA, phib)
+        Assert.Equal(Format(nbarA * ilA + nbarB * ilB, "#0.00"), cellule(16, 7))
         Assert.NotEqual(Format(0, "#0.00"), cellule(19, 13))
     End Sub
 
