@@ -859,10 +859,10 @@ Module Calcul
             ' 0.014 gives 8 × 0.000154 ≈ 0.00123.
             Do
                 i = i + 1
-                S1 = j * Math.PI * (dio(i) ^ 2) / 4
                 If i > n Then Exit Do
+                S1 = j * Math.PI * (dio(i) ^ 2) / 4
             Loop Until S1 >= ac
-            If S1 < aux Then
+            If S1 >= ac And S1 < aux Then
                 aux = S1
                 nbar = j
                 phi = dio(i)

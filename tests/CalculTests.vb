@@ -35,4 +35,27 @@ Public Class CalculTests
         Assert.Equal(1, lire)
     End Sub
 
+    ''' <summary>
+    ''' Under 4 MN on a 1 MPa soil, six bars at the largest spacing fall short even at 25 mm, the
+    ''' largest diameter allowed for that section, so more bars are taken. Under 8 MN with every
+    ''' spacing at 0,33 m, no count and diameter up to 40 mm reaches the section: the program says so
+    ''' for each direction.
+    ''' </summary>
+    <Fact>
+    Public Sub Les_barres_HA_couvrent_la_section_ou_le_calcul_le_dit()
+        Poteau_carre_HA(4, 3)
+        q = 1
+        Dim lire As Integer
+        Sbael(lire)
+        Assert.InRange(nbarA * Math.PI * phiA ^ 2 / 4, assa, 1)
+        Assert.InRange(phiA, 0.006, 0.025)
+
+        Poteau_carre_HA(8, 6)
+        q = 1 : espmin = 0.33
+        Using fermeur As New Fermeur
+            Sbael(lire)
+            Assert.Equal({"SEMELLE : module de calcul", "SEMELLE : module de calcul"}, fermeur.Titres)
+        End Using
+    End Sub
+
 End Class

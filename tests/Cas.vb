@@ -20,4 +20,13 @@ Friend Module Cas
         Type_acier = 2 : espmin = 0.1 : espMax = 0.33 : angle1 = 135
     End Sub
 
+    ''' <summary>
+    ''' The same on a 0,5 x 0,5 m column with 12 HA 14 starter bars, under N at the ELU and the ELS.
+    ''' </summary>
+    Public Sub Poteau_carre_HA(ByVal Nelu As Double, ByVal Nels As Double)
+        Exemple_HA_centre()
+        pa = 0.5 : pb = 0.5 : nbag = 4 : nbap = 4 : Ha = 0.014
+        p(1, 1) = Nelu : p(2, 1) = Nels
+    End Sub
+
 End Module

@@ -68,14 +68,11 @@ Public Class RapportsTests
     End Sub
 
     ''' <summary>
-    ''' HA bars with hooks each way, under a 0,5 x 0,5 m column with 12 HA 14 starter bars: the hooks
-    ''' are drawn on the mandrel radius.
+    ''' HA bars with hooks each way under 0,9 MN: the hooks are drawn on the mandrel radius.
     ''' </summary>
     <Fact>
     Public Sub Le_dessin_trace_les_crochets_des_barres_HA()
-        Exemple_HA_centre()
-        pa = 0.5 : pb = 0.5 : nbag = 4 : nbap = 4 : Ha = 0.014
-        p(1, 1) = 0.9 : p(2, 1) = 0.65
+        Poteau_carre_HA(0.9, 0.65)
         Dim lire As Integer
         Sbael(lire)
         Assert.Equal(0, lire)
