@@ -467,7 +467,7 @@ Module Calcul
                 End Select
             Else
                 a = c(i - 1) : b = d(i - 1)
-                If choix = 7 Then h = hld(i)
+                If choix = 7 Then h = hld(i - 1)
             End If
             Call Calc_Hauteur_Semel(lire)
             If lire = 1 Then Exit Sub
@@ -516,6 +516,7 @@ Module Calcul
                                 & vbCr & vbLf & "la condition au poinçonnement !" _
                                 & vbCr & vbLf & "Cliquez sur la touche Retour"
                             MsgBox(msg, MsgBoxStyle.Information, "SEMELLE : module de calcul")
+                            lire = 1
                             Exit Sub
                         End If
                     End If

@@ -58,4 +58,33 @@ Public Class CalculTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' a, b and h imposed (choix 7) under a 0,4 x 0,4 m column: the second combination starts from
+    ''' the imposed height, and a height too thin for punching stops the run.
+    ''' </summary>
+    <Fact>
+    Public Sub Une_hauteur_imposee_vaut_pour_chaque_combinaison_et_le_poinconnement()
+        Exemple_HA_centre()
+        pa = 0.4 : q = 0.5
+        choix = 7 : aL = 1.6 : bL = 1.6 : hL = 0.5
+        p(1, 1) = 0.9 : p(2, 1) = 0.65 : p(1, 2) = 0.7 : p(2, 2) = 0.5
+        Dim lire As Integer
+        Using fermeur As New Fermeur
+            Sbael(lire)
+            Assert.Empty(fermeur.Titres)
+        End Using
+        Assert.Equal(0, lire)
+        Assert.Equal(0.5, h, 6)
+
+        Exemple_HA_centre()
+        pa = 0.4 : q = 0.5
+        choix = 7 : aL = 1.5 : bL = 1.5 : hL = 0.3
+        p(1, 1) = 0.9 : p(2, 1) = 0.65
+        Using fermeur As New Fermeur
+            Sbael(lire)
+            Assert.Equal({"SEMELLE : module de calcul"}, fermeur.Titres)
+        End Using
+        Assert.Equal(1, lire)
+    End Sub
+
 End Class
