@@ -866,6 +866,8 @@ Module Affichage_Note_de_Calcul
         sectionBh = Format(assbh * 10000.0#, "#0.00")
 
         'AS1 (nombre,section en m2 puis mm2) suivant a et b en cm2
+        AsAh = CSng(nbarAh * phiAh ^ 2.0# * Math.PI / 4.0#)
+        AsBh = CSng(nbarBh * phiBh ^ 2.0# * Math.PI / 4.0#)
         longueurCh = Format(AsAh * 10000, "###.00")
         longueurCv = Format(AsBh * 10000, "###.00")
 

@@ -671,7 +671,7 @@ Module Calcul
                         ' Bending stress of the plain section: ms2 divided by the elastic modulus
                         ' b·h²/6.
                         sigma_beton = ms2 / (b * h ^ 2 / 6)
-                        Call Calcul_Poutre_BA(ms2, b, asbh(N_comb))
+                        Call Calcul_Poutre_BA(ms2, b, asah(N_comb))
                     Else
                         If ea(N_comb) > a / 6 Then
                             X = 3 * (a / 2 - ea(N_comb))

@@ -33,6 +33,27 @@ Public Class RapportsTests
     ''' <summary>
     ''' The sample's loads, then combinations 2 to 4 at both states: p has no column after the fourth.
     ''' </summary>
+    ''' <summary>
+    ''' The sample's column with HA bars under a moment along a that lifts part of the footing, top
+    ''' steel allowed.
+    ''' </summary>
+    <Fact>
+    Public Sub La_note_donne_l_acier_haut_suivant_A()
+        Exemple_HA_centre()
+        dss = 0.018 : ELU = 1.35 : ELS = 1 : Ferraillage_haut = True
+        mty(1, 1) = 0.6 : mty(2, 1) = 0.1
+        Dim lire As Integer
+        Using fermeur As New Fermeur
+            Sbael(lire)
+        End Using
+        Assert.Equal(0, lire)
+        Assert.True(assah > 0)
+        Assert.Equal(0.0, assbh)
+        Note_de_calcul()
+        Dim ligne As String = Document().Single(Function(l) l.StartsWith(" Section Acier supérieur suivant A"))
+        Assert.EndsWith(nbarAh & " HA " & Format(phiAh * 1000, "###.00") & "  soit ( " & Format(nbarAh * Math.PI * phiAh ^ 2 / 4 * 10000, "###.00") & " cm2)", ligne)
+    End Sub
+
     <Fact>
     Public Sub Le_resume_liste_les_quatre_combinaisons()
         Exemple()
