@@ -1497,7 +1497,7 @@ Module Calcul
                         i = 0
                         Do
                             i = i + 1
-                            Atstt1 = Smt / 10000 + Math.PI * (dio(i) ^ 2) / 4
+                            Atstt1 = Smt * a / 10000 + Math.PI * (dio(i) ^ 2) / 4
                         Loop While Atstt1 < Asb
                         nbarB = 1
                         phib = dio(i)
@@ -1507,7 +1507,7 @@ Module Calcul
                         i = 0
                         Do
                             i = i + 1
-                            Atstt1 = (S1 + Smy) / 10000 + Math.PI * (dio(i) ^ 2) / 4
+                            Atstt1 = (S1 + Smy) * a / 10000 + Math.PI * (dio(i) ^ 2) / 4
                         Loop While Atstt1 < Asb
                         nbarB = 1
                         phib = dio(i)

@@ -87,4 +87,23 @@ Public Class CalculTests
         Assert.Equal(1, lire)
     End Sub
 
+    ''' <summary>
+    ''' A 0,80 m wide strip footing under a 20 cm wall with welded mesh on one layer: ST 35 gives
+    ''' 1,28 cm²/m lengthwise, short of Asb over the width, so one bar is added.
+    ''' </summary>
+    <Fact>
+    Public Sub La_barre_ajoutee_au_treillis_complete_la_section_sur_la_largeur()
+        Exemple()
+        geom = 2 : Voile = 1 : Attente = True : HAvoile = 0.01 : espvoile = 0.2 : Rang = 1 : Lvoile = 0.2
+        p(1, 1) = 0.27 : mty(1, 1) = 0 : p(2, 1) = 0.2 : mty(2, 1) = 0
+        Dim lire As Integer
+        Sbael(lire)
+        Assert.Equal(0.8, a, 6)
+        Assert.Equal(1, nbarB)
+        Const treillis As Double = 0.000128
+        Assert.InRange(treillis * a + Math.PI * phib ^ 2 / 4, assb, 1)
+        Dim inferieur As Double = dio(Array.IndexOf(dio, phib) - 1)
+        Assert.True(treillis * a + Math.PI * inferieur ^ 2 / 4 < assb)
+    End Sub
+
 End Class
