@@ -1696,9 +1696,9 @@ Module Calcul
         xme3 = 1 / EF(3) + 1 / EF(4) + 1 / EF(5)
         xmo2 = 1 / EF(6) + 1 / EF(7) + 1 / EF(8)
         xpo2 = 1 / EF(9) + 1 / EF(10) + 1 / EF(11) + 1 / EF(12) + 1 / EF(13) + 1 / EF(14) + 1 / EF(15) + 1 / EF(16)
-        ' Weighted combination of the slice moduli. With every EF equal to E, the sum is 9.58/E
-        ' and Sm ≈ 0.418·E.
-        Sm = 1 / EF(1) + 1 / (0.85 * EF(2)) + xme3 + 0.4 * xmo2 + xpo2 * 0.4
+        ' Weighted combination of the slice moduli, with the harmonic means of slices 3 to 5, 6 to
+        ' 8 and 9 to 16. With every EF equal to E, the sum is 3.98/E and Sm ≈ E.
+        Sm = 1 / EF(1) + 1 / (0.85 * EF(2)) + xme3 / 3 + 0.4 * xmo2 / 3 + xpo2 / 8 * 0.4
         Sm = 4 / Sm
         rap = a / b
         ' Shape factors step with a/b at 1, 2, 3 and 5.

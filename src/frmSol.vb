@@ -305,6 +305,13 @@ Public Class frmSol
 
     End Sub
 
+    Private Sub TextAlpha_Lostfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextAlpha.LostFocus
+
+        If (TextAlpha.Text = "") Then TextAlpha.Text = "0"
+        General.alpha = CSng(Me.TextAlpha.Text)
+
+    End Sub
+
 #End Region
 
 End Class

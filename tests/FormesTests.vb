@@ -109,4 +109,33 @@ Public Class FormesTests
         Assert.True(lc > 0)
     End Sub
 
+    ''' <summary>
+    ''' α typed in Caractéristiques du sol, then the sample sized on a soil of modulus 10 MPa at
+    ''' every depth, measured above the footing and in the middle of slices 1 to 14 (b/2 = 0,875 m):
+    ''' the consolidation term uses α, and the deviatoric modulus Ed is 10 MPa. a/b lies between 1
+    ''' and 2, so the shape factors are 1.2 and 1.53.
+    ''' </summary>
+    <Fact>
+    Public Sub Le_tassement_prend_alpha_et_le_module_du_sol()
+        Exemple_HA_centre()
+        Tass = True
+        For i As Integer = 1 To 15
+            z(i) = hf + (i - 1.5) * 0.875 : EM(i) = 10
+        Next
+        Using sol As New frmSol
+            sol.Show()
+            sol.TextAlpha.Text = Format(0.5, "0.0")
+            GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(sol.TextAlpha, {EventArgs.Empty})
+        End Using
+        Assert.Equal(0.5, alpha)
+        Dim lire As Integer
+        Sbael(lire)
+        Assert.Equal(1.75, b, 6)
+        Dim xp3 As Double = p(2, 1) / (a * b)
+        Assert.Equal(alpha * xp3 * 1.2 * b / (9 * 10), Sc, 9)
+        Dim ed As Double = 2 * xp3 * 0.6 * (1.53 * b / 0.6) ^ alpha / (9 * Sd)
+        Assert.InRange(ed, 9.9, 10.1)
+    End Sub
+
 End Class
