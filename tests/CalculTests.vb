@@ -28,10 +28,7 @@ Public Class CalculTests
         mty(1, 1) = 0
         choix = 6 : aL = 1 : bL = 1
         Dim lire As Integer
-        Using fermeur As New Fermeur
-            Sbael(lire)
-            Assert.Equal({"SEMELLE : module de calcul"}, fermeur.Titres)
-        End Using
+        Assert.Equal({"SEMELLE : module de calcul"}, Calcul_repondu(lire))
         Assert.Equal(1, lire)
     End Sub
 
@@ -52,10 +49,7 @@ Public Class CalculTests
 
         Poteau_carre_HA(8, 6)
         q = 1 : espmin = 0.33
-        Using fermeur As New Fermeur
-            Sbael(lire)
-            Assert.Equal({"SEMELLE : module de calcul", "SEMELLE : module de calcul"}, fermeur.Titres)
-        End Using
+        Assert.Equal({"SEMELLE : module de calcul", "SEMELLE : module de calcul"}, Calcul_repondu(lire))
     End Sub
 
     ''' <summary>
@@ -69,10 +63,7 @@ Public Class CalculTests
         choix = 7 : aL = 1.6 : bL = 1.6 : hL = 0.5
         p(1, 1) = 0.9 : p(2, 1) = 0.65 : p(1, 2) = 0.7 : p(2, 2) = 0.5
         Dim lire As Integer
-        Using fermeur As New Fermeur
-            Sbael(lire)
-            Assert.Empty(fermeur.Titres)
-        End Using
+        Assert.Empty(Calcul_repondu(lire))
         Assert.Equal(0, lire)
         Assert.Equal(0.5, h, 6)
 
@@ -80,10 +71,7 @@ Public Class CalculTests
         pa = 0.4 : q = 0.5
         choix = 7 : aL = 1.5 : bL = 1.5 : hL = 0.3
         p(1, 1) = 0.9 : p(2, 1) = 0.65
-        Using fermeur As New Fermeur
-            Sbael(lire)
-            Assert.Equal({"SEMELLE : module de calcul"}, fermeur.Titres)
-        End Using
+        Assert.Equal({"SEMELLE : module de calcul"}, Calcul_repondu(lire))
         Assert.Equal(1, lire)
     End Sub
 

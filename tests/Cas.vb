@@ -29,4 +29,14 @@ Friend Module Cas
         p(1, 1) = Nelu : p(2, 1) = Nels
     End Sub
 
+    ''' <summary>
+    ''' Runs Calcul with the tests' user answering each message that it shows, and gives their titles.
+    ''' </summary>
+    Public Function Calcul_repondu(ByRef lire As Integer) As List(Of String)
+        Using fermeur As New Fermeur
+            Sbael(lire)
+            Return fermeur.Titres
+        End Using
+    End Function
+
 End Module

@@ -43,9 +43,7 @@ Public Class RapportsTests
         dss = 0.018 : ELU = 1.35 : ELS = 1 : Ferraillage_haut = True
         mty(1, 1) = 0.6 : mty(2, 1) = 0.1
         Dim lire As Integer
-        Using fermeur As New Fermeur
-            Sbael(lire)
-        End Using
+        Calcul_repondu(lire)
         Assert.Equal(0, lire)
         Assert.True(assah > 0)
         Assert.Equal(0.0, assbh)
@@ -79,10 +77,7 @@ Public Class RapportsTests
         Exemple()
         mty(1, 1) = 0 : mty(2, 1) = 0
         Dim lire As Integer
-        Using fermeur As New Fermeur
-            Sbael(lire)
-            Assert.Equal({"Module de calcul"}, fermeur.Titres)
-        End Using
+        Assert.Equal({"Module de calcul"}, Calcul_repondu(lire))
         Assert.Equal(0, lire)
         Assert.Equal(2, nbLit)
         Dessiner()
