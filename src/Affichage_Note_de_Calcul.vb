@@ -573,12 +573,12 @@ Module Affichage_Note_de_Calcul
                     End Select
 
                 ' For an unreinforced footing, the only steel is the tie, and sectionB is the
-                ' value compared. With mesh, longueurV is taken from sp and holds a total across
-                ' the width, not a value per metre.
+                ' value compared. With mesh, longueurV is the section per metre from sp times the
+                ' width a.
                 Case 3        '(semelle non armée --> filante avec section acier= section de chainage
                     Select Case Type_acier
                         Case 1       'acier TS
-                            as2 = sp(NLit_TS(1))
+                            as2 = sp(NLit_TS(1)) * a
                             longueurV = Format(as2, "#0.00")
                             bv = "Chainage de principe suivant article 2,53 du DTU 13.12 :"
                             Affichage(bv)

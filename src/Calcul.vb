@@ -287,8 +287,11 @@ Module Calcul
     ''' detailing by footing and steel type, and finally settlement.
     ''' </summary>
     Sub Sbael(ByRef lire%)
-        Dim eA#(4), atb0st#(4), i%, e#
+        Dim eA#(4), eb#(4), atb0st#(4), i%, e#
         Call ddio()
+        ' Clears the per-combination arrays first, so that a run stopped early leaves none of its
+        ' values to the envelope in Calcul_Semel_ELU. hld is not cleared.
+        ReDim asah(4), asbh(4), asa(4), Asb(4), calc(2, 4), tau(4)
         ' For fc = 25, gamab = 1.5, fe = 500 and gamas = 1.15, this gives fb ≈ 14.17, ft = 2.1,
         ' taul = 0.75 and fs ≈ 434.8.
         fb = 0.85 * fc / gamab
@@ -335,7 +338,7 @@ Module Calcul
 
         ' ELS must run after ELU. Calcul_Semel_ELU fills assa, assb, assah and assbh, and
         ' Calcul_Semel_ELS then multiplies them for fis = 2 or 3.
-        Call Calcul_Semel_ELU(lire, eA, atb0st)
+        Call Calcul_Semel_ELU(lire, eA, eb, atb0st)
 
         If lire = 1 Then Exit Sub
 
@@ -348,7 +351,7 @@ Module Calcul
                 Select Case Type_acier
                     Case 1 'acier TS
 
-                        Call Ferraillage_TS(assa, a, assb, lire, nasacomb, nasbcomb, eA, eA)
+                        Call Ferraillage_TS(assa, a, assb, lire, nasacomb, nasbcomb, eA, eb)
                         If lire = 1 Then Exit Sub
                         Call Fiche_de_ferraillage_poteau()
                     Case 2
@@ -415,9 +418,6 @@ Module Calcul
         End Select
         'calcul du tassement
         If Tass Then Call Calcul_tassement()
-        ' Clears the per-combination arrays so the next call starts from zeros, which the envelope
-        ' in Calcul_Semel_ELU relies on. hld is not cleared.
-        ReDim asah(4), asbh(4), asa(4), Asb(4), calc(2, 4), tau(4)
 
     End Sub
 
@@ -427,8 +427,8 @@ Module Calcul
     ''' one starts from the dimensions found for the previous combination, so a and b never shrink
     ''' between combinations.
     ''' </summary>
-    Private Sub Calcul_Semel_ELU(ByRef lire As Integer, ByRef eA() As Double, ByRef atb0st() As Double)
-        Dim eb#(4), c#(4), d#(4), i%, S1#, pc#
+    Private Sub Calcul_Semel_ELU(ByRef lire As Integer, ByRef eA() As Double, ByRef eb() As Double, ByRef atb0st() As Double)
+        Dim c#(4), d#(4), i%, S1#, pc#
         For i = 1 To 4
             If p(1, i) = 0 Then Exit For
             lire = 0
@@ -576,7 +576,7 @@ Module Calcul
             If assbh < asbh(i + 1) Then assbh = asbh(i + 1) : nasbhcomb = i + 1
             If taumax < tau(i + 1) Then taumax = tau(i + 1) : ntaumax = i + 1
         Next i
-        Erase eb, c, d
+        Erase c, d
     End Sub
 
     ''' <summary>
@@ -1281,7 +1281,7 @@ Module Calcul
         Dim a1#, ba#, ba1#, Qu#, S#
         If comb(1, n_comb) = 1 Then Qu = 4 * tol1 / 3 Else Qu = tol1
         Select Case choix
-            Case 6
+            Case 6, 7
                 Call Contrainte_Sol_ELU(n_comb, ba1, eA, eb)
                 If ba1 > Qu * Q Then lire = 1
                 Exit Sub
@@ -1482,7 +1482,7 @@ Module Calcul
                         lire = 1
                         Exit Sub
                     End If
-                    If e1 > ei Then
+                    If e1 < ei Then
                         tap(1) = False : tap(2) = True
                         nbLit = 2
                     Else
@@ -1524,6 +1524,7 @@ Module Calcul
                 A1 = A1 - 2 * enr
                 n2 = CInt(A1 / DS) + 1
                 Atstt1 = n2 * Math.PI * (dk ^ 2) / 4
+                nbarB = n2 : phib = dk : iretB = 0 : ilB = 0 : lb = 0
                 Do While Atstt1 < ac
                     i = i + 1
                     If i > 8 Then Exit Do

@@ -46,6 +46,8 @@ Module Dispo_constructives
 
         'Les en-têtes et pieds de pages sont différents pour les pages paires et impaires
         ThisDocument.PageSetup.OddAndEvenPagesHeaderFooter = True
+        ' The first page has a header of its own, the title below.
+        ThisDocument.PageSetup.DifferentFirstPageHeaderFooter = True
 
         'Configuration des en-têtes
         ThisDocument.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterFirstPage).Range.Text = "Poteau en béton armé: note de calcul"

@@ -9,6 +9,11 @@ Public Class FrmHypo
 
 #Region " Déclaration des variables"
     Dim reponse As Integer
+    ' The values at opening, which Annuler puts back.
+    Dim nom0 As String = nom, nomaffaire0 As String = nomaffaire, ingenieur0 As String = ingenieur
+    Dim nsem0 As Integer = nsem, geom0 As Integer = geom, Rang0 As Integer = Rang, choix0 As Integer = choix
+    Dim Position0 As Integer = Position_chainage, fouille0 As Integer = fouille, aL0 As Double = aL, bL0 As Double = bL, hL0 As Double = hL
+    Dim haut0 As Boolean = Ferraillage_haut, DTU0 As Boolean = DTU, CCTG0 As Boolean = CCTG
 #End Region
 
     Public Sub New()
@@ -914,10 +919,15 @@ Public Class FrmHypo
 
     ''' <summary>
     ''' Lecture runs before verification because the checks read the shared variables it writes. On
-    ''' failure the dialog stays open for correction.
+    ''' failure, or on a box that holds no number, the dialog stays open for correction.
     ''' </summary>
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
-        Lecture()
+        Try
+            Lecture()
+        Catch ex As InvalidCastException
+            MsgBox("Recommencez , une valeur rentrée n'est pas un nombre !", MsgBoxStyle.Critical, "Semelle superficielle Béton Armée")
+            Exit Sub
+        End Try
         ' Must start True because verification can only clear it.
         Dim verif As Boolean = True
         verification(verif)
@@ -930,10 +940,13 @@ Public Class FrmHypo
     End Sub
 
     ''' <summary>
-    ''' Closes without Lecture, so the stored assumptions keep the values they had when the dialog
-    ''' opened.
+    ''' Puts back the values that the dialog opened with, which a refused OK or the footing type list
+    ''' may have overwritten.
     ''' </summary>
     Private Sub BtnAnnul_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAnnul.Click
+        nom = nom0 : nomaffaire = nomaffaire0 : ingenieur = ingenieur0 : nsem = nsem0 : geom = geom0 : Rang = Rang0 : choix = choix0
+        Position_chainage = Position0 : fouille = fouille0 : aL = aL0 : bL = bL0 : hL = hL0
+        Ferraillage_haut = haut0 : DTU = DTU0 : CCTG = CCTG0
         Me.Dispose()
         Me.Finalize()
     End Sub

@@ -102,8 +102,9 @@ Public Class FrmIndex
         OpenFileDialog1.Filter = "Fichiers textes (*.txt)|*.txt|Tous les fichiers (*.*)|*.*"
         OpenFileDialog1.FilterIndex = 1
         OpenFileDialog1.RestoreDirectory = True
-        OpenFileDialog1.ShowDialog()
-        ' An empty FileName means no file was chosen, so the project in memory is left untouched.
+        ' A cancelled dialog or an empty FileName means no file was chosen, so the project in memory
+        ' is left untouched; FileName may still hold the file opened before.
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         If OpenFileDialog1.FileName <> "" Then
             ' Clears the current project first, so the file is read into an empty state.
             Mise_a_zero_generale()
@@ -154,7 +155,8 @@ Public Class FrmIndex
         SaveFileDialog1.Filter = "Fichiers textes (*.txt)|*.txt|Tous les fichiers (*.*)|*.*"
         SaveFileDialog1.FilterIndex = 1
         SaveFileDialog1.RestoreDirectory = True
-        SaveFileDialog1.ShowDialog()
+        ' A cancelled dialog writes nothing, though FileName may still hold the file chosen before.
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         If SaveFileDialog1.FileName <> "" Then
             l_strFileName = SaveFileDialog1.FileName

@@ -303,6 +303,8 @@ Module Lecture
                 longueur = CInt(Len(tab(gan + 1)))
             End If
         Loop Until ter(gan) = 0
+        ' The rows of names part their fields with tabs; tab(1) is then the first field.
+        If InStr(toto, vbTab) <> 0 Then tab = Split(vbTab & toto, vbTab)
         '--------------------------------------- Lecture des données---------------------------------
         Select Case k
             Case 1
@@ -555,11 +557,11 @@ Module Lecture
 
                 'Ecriture de la géometrie
                 fichier.WriteLine("Geometrie")
-                ' The reader splits on spaces, so each of these values comes back in its own field
-                ' only if it is a single word. The same holds for nom two lines below.
-                fichier.WriteLine(CStr(General.nomaffaire) & " " & CStr(General.ingenieur))
+                ' Names may hold spaces or be empty, so a tab parts the fields of this row and of
+                ' the row of nom two lines below, and the reader splits those rows on it.
+                fichier.WriteLine(CStr(General.nomaffaire) & vbTab & CStr(General.ingenieur))
                 fichier.WriteLine(CStr(General.choix) & " " & CStr(General.aL) & " " & CStr(General.bL) & " " & CStr(General.hL))
-                fichier.WriteLine(CStr(General.geom) & " " & CStr(General.nom) & " " & CStr(General.nsem))
+                fichier.WriteLine(CStr(General.geom) & vbTab & CStr(General.nom) & vbTab & CStr(General.nsem))
                 fichier.WriteLine(CStr(General.pa) & " " & CStr(General.pb) & " " & CStr(General.nbag) & " " & CStr(General.nbap) & " " & CStr(General.Ha))
                 fichier.WriteLine(CStr(General.Voile) & " " & CStr(General.Lvoile) & " " & CStr(General.HAvoile) & " " _
                 & CStr(General.espvoile) & " " & CStr(General.Position_chainage) & " " & CStr(General.Attente) & " " & CStr(General.Rang))

@@ -105,8 +105,8 @@ Module Resultat_Excel
         End With
         ''*********************Récupération de Métré des éléments de géometrie*****************************************************
         With oXL.ActiveWorkbook.Worksheets("1")
-            ' Row 11 is one footing, row 12 the total for nsem footings; row 12 keeps what the
-            ' sheet already holds when nsem is 1.
+            ' Row 11 is one footing, row 12 the total for nsem footings; row 12 is emptied when
+            ' nsem is 1, so that no earlier run's totals stay there.
             .cells(7 + 4, 2).Value = dvols
             .cells(7 + 4, 3).Value = dAci
             .cells(7 + 4, 4).Value = dcofs
@@ -123,6 +123,10 @@ Module Resultat_Excel
                 .cells(8 + 4, 5).Value = dSdens
                 .cells(8 + 4, 6).Value = dvbp1
                 .cells(8 + 4, 7).Value = dvolt1
+            Else
+                For i = 1 To 7
+                    .cells(8 + 4, i).Value = ""
+                Next i
             End If
         End With
         '***************************************************************************************************************************
@@ -185,6 +189,12 @@ Module Resultat_Excel
                 .cells(19, 12).Value = dpHA1(10)
                 'affectation du poids d'acier
                 .cells(19, 13).Value = dutot1
+            Else
+                ' Rows 18 and 19 are emptied for one footing, as row 12 is.
+                .cells(18, 1).Value = "" : .cells(19, 13).Value = ""
+                For i = 3 To 12
+                    .cells(18, i).Value = "" : .cells(19, i).Value = ""
+                Next i
             End If
         End With
 

@@ -1,6 +1,9 @@
 Option Strict Off
 Option Explicit On
 Public Class frmAcier
+    ' The values at opening, which Annuler puts back.
+    Dim fe0 As Integer = fe, gamaS0 As Double = gamaS, ancrage0 As Integer = ancrage, Type_acier0 As Integer = Type_acier
+    Dim crochet_TS0 As Boolean = crochet_TS, nbLit0 As Integer = nbLit, espmin0 As Double = espmin, espMax0 As Double = espMax, angle10 As Integer = angle1
 
     Private Sub frmAcier_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -89,7 +92,7 @@ Public Class frmAcier
 
     ''' <summary>
     ''' Lecture has already written fe, gamaS and the other settings before this runs. A False
-    ''' result keeps the dialog open but does not restore the earlier values.
+    ''' result keeps the dialog open; Annuler then puts back the earlier values.
     ''' </summary>
     Private Sub Verification(ByRef Verif As Boolean)
 
@@ -111,7 +114,7 @@ Public Class frmAcier
         If espmin > espMax Then
             msg = "L'espacement minimum entre barres d'acier est supérieur à l'espacement maximum!" & vbCrLf &
             "Merci de modifier les données"
-            MsgBox(msg, MsgBoxStyle.Information + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, Me.Text)
+            MsgBox(msg, MsgBoxStyle.Information, Me.Text)
             Verif = False
             Textespmin.Focus()
             Exit Sub
@@ -171,7 +174,13 @@ Public Class frmAcier
         ' Verification only ever sets this to False, so it must start True.
         Dim Verif As Boolean = True
 
-        Call Lecture()
+        Try
+            Call Lecture()
+        Catch ex As InvalidCastException
+            msg = "Une valeur saisie n'est pas un nombre." & vbCrLf & "Merci de modifier les données"
+            MsgBox(msg, MsgBoxStyle.Information, Me.Text)
+            Exit Sub
+        End Try
         Call Verification(Verif)
         If Verif = False Then Exit Sub
 
@@ -180,6 +189,8 @@ Public Class frmAcier
     End Sub
 
     Private Sub BtnAnnul_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAnnul.Click
+        fe = fe0 : gamaS = gamaS0 : ancrage = ancrage0 : Type_acier = Type_acier0 : crochet_TS = crochet_TS0
+        nbLit = nbLit0 : espmin = espmin0 : espMax = espMax0 : angle1 = angle10
         Me.Dispose() : Me.Finalize()
     End Sub
 
@@ -199,6 +210,7 @@ Public Class frmAcier
             chkCrochet.Checked = False
             chk2TS.Enabled = False
             chkCrochet.Enabled = False
+            Textespmin.Enabled = True : TextespMax.Enabled = True
         End If
     End Sub
 

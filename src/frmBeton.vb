@@ -1,5 +1,7 @@
 Public Class frmBeton
     Dim Eyb As Integer, Cg As Single, Verif As Boolean
+    ' The values at opening, which Annuler puts back.
+    Dim fc0 As Integer = fc, gamaB0 As Double = gamaB, propEp0 As Double = propEp, propDeb0 As Double = propDeb, enr0 As Double = enr, fis0 As Integer = fis
 
     Private Sub frmBeton_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Affichage()
@@ -85,9 +87,10 @@ Public Class frmBeton
         End Select
     End Sub
     ''' <summary>
-    ''' This only runs on a mouse click, so it clears the box for fresh input.
+    ''' Runs when the button is checked, by the mouse or the keyboard, and clears the box for fresh
+    ''' input; Affichage fills it after checking the button.
     ''' </summary>
-    Private Sub RbtnAutre_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles RbtnAutre.MouseUp
+    Private Sub RbtnAutre_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles RbtnAutre.CheckedChanged
 
         If RbtnAutre.Checked = True Then
             TextEnr.Text = ""
@@ -188,7 +191,13 @@ Public Class frmBeton
     ''' is reset so the next click checks again, and the form stays open.
     ''' </summary>
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
-        Lecture()
+        Try
+            Lecture()
+        Catch ex As InvalidCastException
+            msg = "Une valeur saisie n'est pas un nombre." & vbCrLf & "Merci de modifier les données"
+            MsgBox(msg, vbInformation, Me.Text)
+            Exit Sub
+        End Try
         Verification()
         If Verif = False Then
             Verif = True
@@ -197,9 +206,11 @@ Public Class frmBeton
         End If
     End Sub
     ''' <summary>
-    ''' Closes without calling Lecture, so the module values stay unchanged.
+    ''' Puts back the module values that the dialog opened with, which a refused OK may have
+    ''' overwritten.
     ''' </summary>
     Private Sub BtnAnnul_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAnnul.Click
+        fc = fc0 : gamaB = gamaB0 : propEp = propEp0 : propDeb = propDeb0 : enr = enr0 : fis = fis0
         Me.Dispose() : Me.Finalize()
     End Sub
 End Class

@@ -26,6 +26,7 @@ Public Class frmDessin
         Catch ex As Exception
             MessageBox.Show("Pas d'imprimante connectée !", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        maperçu.Dispose()
     End Sub
 
     Private Sub mnuImprimer_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -552,7 +553,7 @@ Public Class frmDessin
                         Case 1
                             xb = Format(General.ilB, "#0.00")
                             Gr_h = gr_hvoib + " HA" + gr_diamb + " x " + xb + "  e= " + zangeb
-                        Case 2
+                        Case 2, 3
                             Gr_h = gr_hvoib + " HA" + gr_diamb + "  e= " + zangeb
                     End Select
 

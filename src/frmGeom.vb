@@ -3,6 +3,8 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Public Class frmGeom
 	Inherits System.Windows.Forms.Form
+	' refus is set when a diameter is not a bar size; Ha0 and HAvoile0 are the diameters at opening.
+	Dim refus As Boolean, Ha0 As Double = Ha, HAvoile0 As Double = HAvoile
 	
 	
 	Private Sub frmGeom_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -354,10 +356,13 @@ Public Class frmGeom
 	End Sub
 	
 	''' <summary>
-	''' The shared values are written by lecture before the form is disposed.
+	''' The shared values are written by lecture before the form is disposed. A diameter that is not
+	''' a bar size keeps the form open, with the diameters it opened with.
 	''' </summary>
 	Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
+		refus = False
 		lecture()
+		If refus Then Ha = Ha0 : HAvoile = HAvoile0 : Exit Sub
 		Dispose()
 		Me.Finalize()
 	End Sub
@@ -470,6 +475,7 @@ Public Class frmGeom
 		msg = "Recommencez , la valeur rentrée ne" & Chr(13) & Chr(10) & " correspond pas à un diamètre de barre ! "
 		MsgBox(msg, MsgBoxStyle.Critical)
 		Verif_HA = False
+		refus = True
 	End Sub
 	
 	Private Sub Verification()

@@ -236,6 +236,7 @@ End Class
 Public Class PageSetup
     Public ReadOnly Property TextColumns As New TextColumns
     Public Property OddAndEvenPagesHeaderFooter As Boolean
+    Public Property DifferentFirstPageHeaderFooter As Boolean
 End Class
 
 Public Class TextColumns
