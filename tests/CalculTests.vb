@@ -22,6 +22,10 @@ Public Class CalculTests
         Assert.Equal(0.014, phiA, 6)
     End Sub
 
+    ''' <summary>
+    ''' Imposed a and b too small under a centred load, then a, b and h imposed under the sample's
+    ''' moment: the soil pressure is checked in both and the run stops.
+    ''' </summary>
     <Fact>
     Public Sub Des_cotes_imposees_trop_petites_arretent_le_calcul()
         Exemple()
@@ -30,6 +34,57 @@ Public Class CalculTests
         Dim lire As Integer
         Assert.Equal({"SEMELLE : module de calcul"}, Calcul_repondu(lire))
         Assert.Equal(1, lire)
+
+        Exemple_HA_centre()
+        mty(1, 1) = 0.13
+        choix = 7 : aL = 1 : bL = 1 : hL = 0.5
+        Assert.Equal({"SEMELLE : module de calcul"}, Calcul_repondu(lire))
+        Assert.Equal(1, lire)
+    End Sub
+
+    ''' <summary>
+    ''' A second combination whose ELS resultant leaves the footing stops the run after the ELU
+    ''' steel: the next run, on the first combination alone, keeps none of that steel.
+    ''' </summary>
+    <Fact>
+    Public Sub Un_calcul_arrete_ne_laisse_rien_au_suivant()
+        Exemple_HA_centre()
+        Dim lire As Integer
+        Sbael(lire)
+        Dim seule As Double = assa
+
+        Exemple_HA_centre()
+        p(1, 2) = 3 : p(2, 2) = 2 : mty(2, 2) = 10
+        Sbael(lire)
+        Assert.Equal(1, lire)
+
+        Exemple_HA_centre()
+        Sbael(lire)
+        Assert.Equal(0, lire)
+        Assert.Equal(seule, assa, 9)
+    End Sub
+
+    ''' <summary>
+    ''' Welded mesh under a wall, loaded beyond the largest single mesh: the user takes two layers,
+    ''' and two are kept. A strip footing's tie mesh whose first size suffices gives its wires.
+    ''' </summary>
+    <Fact>
+    Public Sub Le_treillis_du_voile_et_du_chainage_est_retenu()
+        Exemple()
+        geom = 2 : Voile = 1 : Lvoile = 0.2
+        p(1, 1) = 0.7 : mty(1, 1) = 0 : p(2, 1) = 0.5 : mty(2, 1) = 0
+        Dim lire As Integer
+        Assert.Equal({"Module de calcul"}, Calcul_repondu(lire))
+        Assert.Equal(0, lire)
+        Assert.Equal(2, nbLit)
+
+        Exemple()
+        geom = 3 : Voile = 1 : Lvoile = 0.2 : Position_chainage = 1
+        p(1, 1) = 0.5 : mty(1, 1) = 0 : p(2, 1) = 0.37 : mty(2, 1) = 0
+        Calcul_repondu(lire)
+        Assert.Equal(0, lire)
+        Assert.Equal(0, NLit_TS(1))
+        Assert.InRange(nbarB * Math.PI * phib ^ 2 / 4, assb, 1)
     End Sub
 
     ''' <summary>

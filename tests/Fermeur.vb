@@ -10,6 +10,10 @@ Friend Class Fermeur
     Implements IDisposable
 
     Public ReadOnly Titres As New List(Of String)
+    ''' <summary>
+    ''' Closes each window, as its Annuler button does, instead of answering with its default button.
+    ''' </summary>
+    Public Annule As Boolean
     Private ReadOnly minuterie As New Timer With {.Interval = 200}
     Private ReadOnly vues As New HashSet(Of Form)
 
@@ -22,7 +26,7 @@ Friend Class Fermeur
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
             If frm.Modal AndAlso vues.Add(frm) Then
                 Titres.Add(frm.Text)
-                If frm.AcceptButton Is Nothing Then frm.Close() Else frm.AcceptButton.PerformClick()
+                If frm.AcceptButton Is Nothing OrElse Annule Then frm.Close() Else frm.AcceptButton.PerformClick()
             End If
         Next
     End Sub

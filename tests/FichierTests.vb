@@ -9,7 +9,7 @@ Public Class FichierTests
     <Fact>
     Public Sub Enregistrer_puis_ouvrir_rend_le_projet()
         Exemple()
-        nomaffaire = "Essai" : ingenieur = "BAEL"
+        nomaffaire = "Essai n° 2" : ingenieur = "" : nom = "S 6"
         q = 0.42 : p(2, 3) = 0.5 : mty(1, 1) = -0.13 : Hy(2, 4) = 0.02
         Tass = True : EM(16) = 12.5 : z(16) = 3
         Voile = 1 : Attente = True : HAvoile = 0.008
@@ -21,7 +21,9 @@ Public Class FichierTests
         Lecture_fichier(ok)
 
         Assert.True(ok)
-        Assert.Equal("Essai", nomaffaire)
+        Assert.Equal("Essai n° 2", nomaffaire)
+        Assert.Equal("", ingenieur)
+        Assert.Equal("S 6", nom)
         Assert.Equal(25, fc)
         Assert.Equal(0.42, q)
         Assert.Equal(1.17, p(1, 1))
@@ -75,6 +77,19 @@ Public Class FichierTests
                 fermeur.Titres.Clear()
                 frm.EnregistrerLeProjetToolStripMenuItem.PerformClick()
                 Assert.Equal({frm.Text}, fermeur.Titres)
+
+                ' Ouvrir and Enregistrer sous, cancelled while their dialogs still hold a file.
+                fermeur.Titres.Clear()
+                fermeur.Annule = True
+                p(1, 1) = 2
+                frm.OpenFileDialog1.FileName = Path.Combine(racine, "data", "Exemple 1.txt")
+                frm.SaveFileDialog1.FileName = Path.Combine(racine, "data", "Autre.txt")
+                File.Delete(frm.SaveFileDialog1.FileName)
+                frm.OuvrirUnProjetToolStripMenuItem.PerformClick()
+                frm.EnregistrerLeProjetSousToolStripMenuItem.PerformClick()
+                Assert.Equal({"Ouvrir le projet", "Enregistrer le projet sous ..."}, fermeur.Titres)
+                Assert.Equal(2.0, p(1, 1))
+                Assert.False(File.Exists(frm.SaveFileDialog1.FileName))
             End Using
         Finally
             Directory.SetCurrentDirectory(ici)

@@ -77,6 +77,59 @@ Public Class FormesTests
     End Sub
 
     ''' <summary>
+    ''' Entries that are refused, or that are no number, keep each dialog open; Annuler then puts
+    ''' back the values that it opened with.
+    ''' </summary>
+    <Fact>
+    Public Sub Une_saisie_refusee_garde_le_dialogue_et_Annuler_rend_les_valeurs()
+        Exemple()
+        Using fermeur As New Fermeur, hypo As New FrmHypo, beton As New frmBeton, acier As New frmAcier, geo As New frmGeom
+            hypo.Show() : beton.Show() : acier.Show() : geo.Show()
+            hypo.Textnsem.Text = "4"
+            hypo.RbtnChoix4.Checked = True
+            hypo.BtnOK.PerformClick()
+            hypo.Texta4.Text = "100" : hypo.TextB4.Text = "200"
+            hypo.BtnOK.PerformClick()
+            Assert.False(hypo.IsDisposed, "hypo")
+            hypo.BtnAnnul.PerformClick()
+
+            ' Autre, checked from the keyboard, opens its box empty.
+            beton.RbtnAutre.Checked = True
+            Assert.True(beton.TextEnr.Enabled)
+            beton.TextFc.Text = "30"
+            beton.BtnOK.PerformClick()
+            Assert.False(beton.IsDisposed, "beton")
+            beton.BtnAnnul.PerformClick()
+
+            ' The sample's welded mesh, then HA bars: their spacings open for entry.
+            acier.RbtnHA.Checked = True
+            Relacher(acier.RbtnHA)
+            Assert.True(acier.Textespmin.Enabled)
+            acier.Textespmin.Text = ""
+            acier.BtnOK.PerformClick()
+            acier.Textespmin.Text = "40"
+            acier.BtnOK.PerformClick()
+            Assert.False(acier.IsDisposed, "acier")
+            acier.BtnAnnul.PerformClick()
+
+            geo.textha.Text = "13"
+            geo.BtnOK.PerformClick()
+            Assert.False(geo.IsDisposed, "geo")
+            Assert.Equal(0.012, Ha)
+            Dim hypo_titre As String = "Semelle superficielle Béton Armée", acier_titre As String = acier.Text
+            Assert.Equal({hypo_titre, hypo_titre, beton.Text, acier_titre, acier_titre, "SemellesuperficielleBA"}, fermeur.Titres)
+        End Using
+        Assert.Equal(3, nsem)
+        Assert.Equal(1, choix)
+        Assert.Equal(6.0, aL)
+        Assert.Equal(25, fc)
+        Assert.Equal(0.05, enr)
+        Assert.Equal(1, Type_acier)
+        Assert.Equal(0, angle1)
+        Assert.Equal(0.0, espmin)
+    End Sub
+
+    ''' <summary>
     ''' A strip footing under a reinforced wall, with starter bars chosen in Dispositions
     ''' géométriques, then sized by Calcul with HA bars.
     ''' </summary>

@@ -28,6 +28,14 @@ Public Class RapportsTests
         Assert.Contains("I - Etat Limite Ultime de Résistance :", note)
         Assert.Contains(" Semelle rectangulaire de dimension " & Format(1.95, "#0.00") & " m x" & Format(1.75, "#0.00") & " m", note)
         Assert.Contains(" hauteur : " & Format(0.35, "#0.00") & " m", note)
+
+        ' A strip footing's tie mesh ST 10, 1,19 cm² a metre, over the width a.
+        Exemple()
+        geom = 3 : Voile = 1 : Lvoile = 0.2 : Position_chainage = 1
+        p(1, 1) = 0.5 : mty(1, 1) = 0 : p(2, 1) = 0.37 : mty(2, 1) = 0
+        Calcul_repondu(0)
+        Note_de_calcul()
+        Assert.Contains("ST 10 ( " & Format(1.19 * a, "#0.00") & " cm2 sur la largeur de la semelle)", Document().Single(Function(l) l.Contains("sur la largeur")))
     End Sub
 
     ''' <summary>
@@ -142,6 +150,22 @@ Public Class RapportsTests
         Assert.Equal(phiA, phib)
         Assert.Equal(Format(nbarA * ilA + nbarB * ilB, "#0.00"), cellule(16, 7))
         Assert.NotEqual(Format(0, "#0.00"), cellule(19, 13))
+
+        ' The same footing alone: the rows for several footings are emptied.
+        nsem = 1
+        Try
+            Directory.SetCurrentDirectory(dossier)
+            Affichage_Resultats_Excel()
+        Finally
+            Directory.SetCurrentDirectory(ici)
+        End Try
+        Using flux As FileStream = File.OpenRead(classeur)
+            feuille = New HSSFWorkbook(flux).GetSheet("1")
+        End Using
+        Assert.Equal("", cellule(12, 1))
+        Assert.Equal("", cellule(12, 2))
+        Assert.Equal("", cellule(18, 7))
+        Assert.Equal("", cellule(19, 13))
     End Sub
 
 End Class
