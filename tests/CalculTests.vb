@@ -66,7 +66,9 @@ Public Class CalculTests
 
     ''' <summary>
     ''' Welded mesh under a wall, loaded beyond the largest single mesh: the user takes two layers,
-    ''' and two are kept. A strip footing's tie mesh whose first size suffices gives its wires.
+    ''' and two are kept. A strip footing's tie mesh whose first size suffices gives its wires. The
+    ''' sample's column under a moment along b: the mesh along b is anchored for that eccentricity,
+    ''' and fails the bond check as the mesh along a does.
     ''' </summary>
     <Fact>
     Public Sub Le_treillis_du_voile_et_du_chainage_est_retenu()
@@ -85,6 +87,10 @@ Public Class CalculTests
         Assert.Equal(0, lire)
         Assert.Equal(0, NLit_TS(1))
         Assert.InRange(nbarB * Math.PI * phib ^ 2 / 4, assb, 1)
+
+        Exemple()
+        p(1, 1) = 0.8 : mty(1, 1) = 0 : mx(1, 1) = 0.04 : p(2, 1) = 0.584 : mty(2, 1) = 0 : mx(2, 1) = 0.028
+        Assert.Equal({"Module de calcul", "Semelle : module de calcul", "Semelle : module de calcul"}, Calcul_repondu(lire))
     End Sub
 
     ''' <summary>
