@@ -92,7 +92,8 @@ Public Class RapportsTests
     End Sub
 
     ''' <summary>
-    ''' HA bars with hooks each way under 0,9 MN: the hooks are drawn on the mandrel radius.
+    ''' HA bars with hooks each way under 0,9 MN: the hooks are drawn on the mandrel radius. A strip
+    ''' footing's two tie bars get a label of their own, which shows their spacing.
     ''' </summary>
     <Fact>
     Public Sub Le_dessin_trace_les_crochets_des_barres_HA()
@@ -103,12 +104,25 @@ Public Class RapportsTests
         Assert.Equal(1, Icrochet)
         Assert.True(ilA > a - 2 * enr, ilA.ToString())
         Dessiner()
+
+        Exemple_HA_centre()
+        geom = 3 : Voile = 1 : Lvoile = 0.2 : Position_chainage = 1
+        p(1, 1) = 0.5 : p(2, 1) = 0.37
+        Sbael(lire)
+        Assert.Equal(2, nbarB)
+        Dim avant As Integer = Dessiner()
+        espb = 0.25
+        Assert.NotEqual(avant, Dessiner())
     End Sub
 
-    Private Shared Sub Dessiner()
-        Using frm As New frmDessin, image As New Bitmap(826, 485)
+    ''' <summary>
+    ''' Draws the form and gives the count of its dark pixels.
+    ''' </summary>
+    Private Shared Function Dessiner() As Integer
+        Using frm As New frmDessin
             frm.Show()
-            frm.DrawToBitmap(image, New Rectangle(0, 0, 826, 485))
+            Dim image As New Bitmap(frm.Width, frm.Height)
+            frm.DrawToBitmap(image, New Rectangle(0, 0, frm.Width, frm.Height))
             Dim noirs As Integer = 0
             For x As Integer = 0 To image.Width - 1 Step 2
                 For y As Integer = 0 To image.Height - 1 Step 2
@@ -116,8 +130,10 @@ Public Class RapportsTests
                 Next
             Next
             Assert.True(noirs > 500, noirs.ToString())
+            image.Dispose()
+            Return noirs
         End Using
-    End Sub
+    End Function
 
     ''' <summary>
     ''' The program opens ..\debug\Métré Semelle.xls from its start folder bin\debug.
