@@ -121,17 +121,17 @@ Public Class RapportsTests
     Private Shared Function Dessiner() As Integer
         Using frm As New frmDessin
             frm.Show()
-            Dim image As New Bitmap(frm.Width, frm.Height)
-            frm.DrawToBitmap(image, New Rectangle(0, 0, frm.Width, frm.Height))
-            Dim noirs As Integer = 0
-            For x As Integer = 0 To image.Width - 1 Step 2
-                For y As Integer = 0 To image.Height - 1 Step 2
-                    If image.GetPixel(x, y).GetBrightness() < 0.3 Then noirs += 1
+            Using image As New Bitmap(frm.Width, frm.Height)
+                frm.DrawToBitmap(image, New Rectangle(0, 0, frm.Width, frm.Height))
+                Dim noirs As Integer = 0
+                For x As Integer = 0 To image.Width - 1 Step 2
+                    For y As Integer = 0 To image.Height - 1 Step 2
+                        If image.GetPixel(x, y).GetBrightness() < 0.3 Then noirs += 1
+                    Next
                 Next
-            Next
-            Assert.True(noirs > 500, noirs.ToString())
-            image.Dispose()
-            Return noirs
+                Assert.True(noirs > 500, noirs.ToString())
+                Return noirs
+            End Using
         End Using
     End Function
 
@@ -145,18 +145,21 @@ Public Class RapportsTests
         Directory.CreateDirectory(dossier)
         File.Copy(Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "src", "Métré Semelle.xls"), classeur, True)
         Dim ici As String = Directory.GetCurrentDirectory()
+        Dim feuille As NPOI.SS.UserModel.ISheet = Nothing
+        ' Fills the workbook from its folder, then reads back its sheet.
+        Dim remplir = Sub()
+                          Try
+                              Directory.SetCurrentDirectory(dossier)
+                              Affichage_Resultats_Excel()
+                          Finally
+                              Directory.SetCurrentDirectory(ici)
+                          End Try
+                          Using flux As FileStream = File.OpenRead(classeur)
+                              feuille = New HSSFWorkbook(flux).GetSheet("1")
+                          End Using
+                      End Sub
         Calculer()
-        Try
-            Directory.SetCurrentDirectory(dossier)
-            Affichage_Resultats_Excel()
-        Finally
-            Directory.SetCurrentDirectory(ici)
-        End Try
-
-        Dim feuille As NPOI.SS.UserModel.ISheet
-        Using flux As FileStream = File.OpenRead(classeur)
-            feuille = New HSSFWorkbook(flux).GetSheet("1")
-        End Using
+        remplir()
         Dim cellule = Function(ligne As Integer, colonne As Integer) feuille.GetRow(ligne - 1).GetCell(colonne - 1).ToString()
         Assert.Equal("Volume de béton (m³)", cellule(10, 2))
         Assert.Equal(Format(1.95 * 1.75 * 0.35, "#0.00"), cellule(11, 2))
@@ -169,15 +172,7 @@ Public Class RapportsTests
 
         ' The same footing alone: the rows for several footings are emptied.
         nsem = 1
-        Try
-            Directory.SetCurrentDirectory(dossier)
-            Affichage_Resultats_Excel()
-        Finally
-            Directory.SetCurrentDirectory(ici)
-        End Try
-        Using flux As FileStream = File.OpenRead(classeur)
-            feuille = New HSSFWorkbook(flux).GetSheet("1")
-        End Using
+        remplir()
         Assert.Equal("", cellule(12, 1))
         Assert.Equal("", cellule(12, 2))
         Assert.Equal("", cellule(18, 7))
