@@ -6,15 +6,15 @@ Module Lecture
     '----------------------------------------Objectif : objet'fichier ouvert par l'utilisateur---------------------------------------------------------------------------------
     '-------------------------------------------------------------------------------------------------------------------------------------------------------------------------
     Public Sub Lecture_fichier(ByRef Donnee_OK As Boolean)
-        Dim k, choix, i As Integer
+        Dim section, n_ligne, i As Integer
         Dim ligne As String
         Dim fichier As System.IO.StreamReader
         Dim Erreur As Exception
-        k = 0 ' selon les séries de données
+        section = 0 ' selon les séries de données
         Try
             Donnee_OK = True
             i = 1 ' compteur du nombre de ligne du fichier
-            choix = 1
+            n_ligne = 1
 
             fichier = System.IO.File.OpenText(General.l_strFileName)
             'Récupération du titre du fichier
@@ -33,29 +33,29 @@ Module Lecture
                 ligne = fichier.ReadLine
 
                 If ligne <> "" Then
-                    ' k is 0 between sections, so the line must be a section name or a comment.
+                    ' section is 0 between sections, so the line must be a section name or a comment.
                     ' Values 1 to 4 select Hypothese, Geometrie, Charges and Sol. Sections may
                     ' come in any order, and a repeated section overwrites the earlier values.
-                    Select Case k
+                    Select Case section
                         Case 0
-                            Call Donnees(ligne, k, Donnee_OK)
+                            Call Donnees(ligne, section, Donnee_OK)
                             ' An unknown section name ends reading here, and Finally still closes
                             ' the file.
                             If Donnee_OK = False Then
                                 Exit Sub
                             End If
                         Case 1
-                            ' Here choix is passed as the reader's row counter k and k as its
-                            ' choixx, the section number. Each reader moves to the next row. After
+                            ' Each reader takes the row counter n_ligne and the section number,
+                            ' and moves to the next row. After
                             ' its last row it sets the row back to 1 and the section to 0, so the
                             ' next non-blank line must name a section.
-                            Call Hypo(ligne, choix, k)
+                            Call Hypo(ligne, n_ligne, section)
                         Case 2
-                            Call Geometrie(ligne, choix, k)
+                            Call Geometrie(ligne, n_ligne, section)
                         Case 3
-                            Call Charges(ligne, choix, k)
+                            Call Charges(ligne, n_ligne, section)
                         Case 4
-                            Call Sol_tassement(ligne, choix, k)
+                            Call Sol_tassement(ligne, n_ligne, section)
                     End Select
                 End If
             Loop
@@ -75,15 +75,14 @@ Module Lecture
     '------------------------------------------Module : Entête du fichier------------------------------------------------------------------------------------------------
     '-----------------------------------------Objectif : Vérifier si l'entête est correcte--------------------------------------------------------------------------------
     '-------------------------------------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub titre(ByVal toto As String)
-        Dim longueur, po As Integer
+    Private Sub titre(ByVal ligne As String)
+        Dim po As Integer
         Dim ti As String
-        toto = LCase(toto) 'Mets le paramètre en minuscule
-        toto = Trim(toto)
-        longueur = CInt(Len(toto))
+        ligne = LCase(ligne) 'Mets le paramètre en minuscule
+        ligne = Trim(ligne)
         ' This is only a warning, and reading continues after it. The line was lowercased first,
         ' so any capitalisation of "semelle" matches, anywhere in the line.
-        po = InStr(toto, "semelle", CompareMethod.Binary)
+        po = InStr(ligne, "semelle", CompareMethod.Binary)
         If po = 0 Then
             ti = "Il manque l'entête Semelle dans votre fichier."
             MsgBox(ti, Style, title)
@@ -93,53 +92,47 @@ Module Lecture
     '-------------------------------------Module : Vérifier les données-----------------------------------------------------------------------------------------------
     '----------------------------------------- Objectif : savoir laquelle est à lire------------------------------------------------------------------------------------
     '------------------------------------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub Donnees(ByVal toto As String, ByRef choixx As Integer, ByRef Donnee_OK As Boolean)
-        Dim food, longueur, em, erzy, az As Integer
-        Dim ar(15) As Integer
-        Dim l, nom, back, choix As String
+    Private Sub Donnees(ByVal ligne As String, ByRef section As Integer, ByRef Donnee_OK As Boolean)
+        Dim mot, longueur, position As Integer
+        Dim espaces(15) As Integer
+        Dim l, reste As String
         Dim tab(10) As String
 
-        choix = ""
-        toto = LCase(toto) 'Mets le paramètre en minuscule
-        toto = Trim(toto)
-        tab(1) = Left(toto, 1)
-        choix = tab(1)
+        ligne = LCase(ligne) 'Mets le paramètre en minuscule
+        ligne = Trim(ligne)
+        tab(1) = Left(ligne, 1)
         'On vérifie si c'est un commentaire
         If tab(1) = "'" Then
         Else
-            erzy = InStr(1, toto, "'", CompareMethod.Binary)
-            If erzy <> 0 Then
-                toto = Left(toto, erzy - 1)
-                toto = Trim(toto)
+            position = InStr(1, ligne, "'", CompareMethod.Binary)
+            If position <> 0 Then
+                ligne = Left(ligne, position - 1)
+                ligne = Trim(ligne)
             End If
 
 
-            longueur = CInt(Len(toto))
-            food = 0
-            ar(1) = 1
-            tab(1) = toto
-            ' Splits on spaces. Each pass cuts the first word off tab(food) and puts the trimmed
+            longueur = Len(ligne)
+            mot = 0
+            espaces(1) = 1
+            tab(1) = ligne
+            ' Splits on spaces. Each pass cuts the first word off tab(mot) and puts the trimmed
             ' rest in the next slot, so runs of spaces count as one separator. "sol  ok x" gives
             ' "sol", "ok", "x". tab(10) holds at most ten words; an eleventh raises an index error
             ' that Lecture_fichier catches.
             Do
-                food += 1
-                erzy = InStr(1, tab(food), " ", CompareMethod.Binary)
-                ar(food) = erzy
+                mot += 1
+                position = InStr(1, tab(mot), " ", CompareMethod.Binary)
+                espaces(mot) = position
                 'Récupération du mot affecté de son espace
-                choix = tab(food)
-                back = tab(food)
-                If erzy <> 0 Then
-                    tab(food) = Left(back, erzy - 1)
-                    choix = tab(food)
-                    tab(food + 1) = Right(back, longueur - erzy)
-                    choix = tab(food + 1)
+                reste = tab(mot)
+                If position <> 0 Then
+                    tab(mot) = Left(reste, position - 1)
+                    tab(mot + 1) = Right(reste, longueur - position)
                     'Suppression de l'éventule espace de fin de mot
-                    tab(food + 1) = Trim(tab(food + 1))
-                    choix = tab(food + 1)
-                    longueur = CInt(Len(tab(food + 1)))
+                    tab(mot + 1) = Trim(tab(mot + 1))
+                    longueur = Len(tab(mot + 1))
                 End If
-            Loop Until ar(food) = 0
+            Loop Until espaces(mot) = 0
 
             ' Only the first three letters of the lowercased first word count. So "Hypothese",
             ' "hypothèses" and "HYP" all select section 1, and both "geo" and "géo" select section
@@ -148,15 +141,15 @@ Module Lecture
             'Attribution du num série
             Select Case l
                 Case "hyp"
-                    choixx = 1
+                    section = 1
                 Case "geo"
-                    choixx = 2
+                    section = 2
                 Case "géo"
-                    choixx = 2
+                    section = 2
                 Case "cha"
-                    choixx = 3
+                    section = 3
                 Case "sol"
-                    choixx = 4
+                    section = 4
                 Case Else
                     Donnee_OK = False
 
@@ -168,37 +161,36 @@ Module Lecture
     '-------------------------------------Module Hypothèse------------------------------------------------------------------------------------------------------------------
     '------------------------------------------------Objectif : lire les données hypothèses--------------------------------------------------------------------------------
     '------------------------------------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub Hypo(ByVal toto As String, ByRef k As Integer, ByRef choixx As Integer)
-        Dim foo As Double
-        Dim gan As Integer
-        Dim al(11), longueur, em, erz As Integer
+    Private Sub Hypo(ByVal ligne As String, ByRef n_ligne As Integer, ByRef section As Integer)
+        Dim mot As Integer
+        Dim espaces(11), longueur, position As Integer
         Dim tab(11) As String
-        Dim back As String
+        Dim reste As String
         ' On retire les espace à droites et gauches de la chaine de caractère
-        toto = Trim(toto)
-        tab(1) = Left(toto, 1)
-        longueur = CInt(Len(toto))
-        gan = 0
-        al(1) = 1
-        tab(1) = toto
+        ligne = Trim(ligne)
+        tab(1) = Left(ligne, 1)
+        longueur = Len(ligne)
+        mot = 0
+        espaces(1) = 1
+        tab(1) = ligne
         ' Same space splitting as in Donnees. tab(11) allows eleven words, and the steel row needs
         ' ten.
         Do
-            gan += 1
-            erz = InStr(1, tab(gan), " ", CompareMethod.Binary)
-            al(gan) = erz
-            back = tab(gan)
-            If erz <> 0 Then
-                tab(gan) = Left(back, erz - 1)
-                tab(gan + 1) = Right(back, longueur - erz)
+            mot += 1
+            position = InStr(1, tab(mot), " ", CompareMethod.Binary)
+            espaces(mot) = position
+            reste = tab(mot)
+            If position <> 0 Then
+                tab(mot) = Left(reste, position - 1)
+                tab(mot + 1) = Right(reste, longueur - position)
                 'Suppression de l'éventule espace de fin de mot
-                tab(gan + 1) = Trim(tab(gan + 1))
-                longueur = CInt(Len(tab(gan + 1)))
+                tab(mot + 1) = Trim(tab(mot + 1))
+                longueur = Len(tab(mot + 1))
             End If
-        Loop Until al(gan) = 0
+        Loop Until espaces(mot) = 0
 
         '------------------------ Lecture des données--------------------------------------------
-        Select Case k
+        Select Case n_ligne
             Case 1
 
                 General.fc = CInt(tab(1))
@@ -267,49 +259,49 @@ Module Lecture
                 General.DTU = CBool(tab(2))
                 General.CCTG = CBool(tab(3))
         End Select
-        k += 1
+        n_ligne += 1
         ' After the fourth row, the row resets to 1 and the section to 0.
-        If k = 5 Then
-            k = 1
-            choixx = 0
+        If n_ligne = 5 Then
+            n_ligne = 1
+            section = 0
         End If
     End Sub
     '-------------------------------------------------------------------------------------------------------------------------------------------------------------------------
     '----------------------------------------Géometrie de la semelle--------------------------------------------------------------------------------------------------------
     '------------------------------------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub Geometrie(ByVal toto As String, ByRef k As Integer, ByRef choixx As Integer)
-        Dim longueur, gan, lon As Integer
-        Dim ter(15), erz As Integer
+    Private Sub Geometrie(ByVal ligne As String, ByRef n_ligne As Integer, ByRef section As Integer)
+        Dim longueur, mot As Integer
+        Dim espaces(15), position As Integer
         Dim tab(10) As String
-        Dim back As String
+        Dim reste As String
         'On retire les espaces à droites et gauches
-        toto = Trim(toto)
-        tab(1) = Left(toto, 1)
-        longueur = CInt(Len(toto))
-        gan = 0
-        ter(1) = 1
-        tab(1) = toto
+        ligne = Trim(ligne)
+        tab(1) = Left(ligne, 1)
+        longueur = Len(ligne)
+        mot = 0
+        espaces(1) = 1
+        tab(1) = ligne
         'On compte le nombre de mots dans la chaine de caractère
         Do
-            gan += 1
-            erz = InStr(1, tab(gan), " ", CompareMethod.Binary)
-            ter(gan) = erz
-            back = tab(gan)
-            If erz <> 0 Then
-                tab(gan) = Left(back, erz - 1)
-                tab(gan + 1) = Right(back, longueur - erz)
+            mot += 1
+            position = InStr(1, tab(mot), " ", CompareMethod.Binary)
+            espaces(mot) = position
+            reste = tab(mot)
+            If position <> 0 Then
+                tab(mot) = Left(reste, position - 1)
+                tab(mot + 1) = Right(reste, longueur - position)
                 'Suppression de l'éventule espace de fin de mot
-                tab(gan + 1) = Trim(tab(gan + 1))
-                longueur = CInt(Len(tab(gan + 1)))
+                tab(mot + 1) = Trim(tab(mot + 1))
+                longueur = Len(tab(mot + 1))
             End If
-        Loop Until ter(gan) = 0
+        Loop Until espaces(mot) = 0
         ' The rows of names part their fields with tabs; tab(1) is then the first field.
-        If InStr(toto, vbTab) <> 0 Then tab = Split(vbTab & toto, vbTab)
+        If InStr(ligne, vbTab) <> 0 Then tab = Split(vbTab & ligne, vbTab)
         '--------------------------------------- Lecture des données---------------------------------
-        Select Case k
+        Select Case n_ligne
             Case 1
-                General.nomaffaire = CStr(tab(1))
-                General.ingenieur = CStr(tab(2))
+                General.nomaffaire = tab(1)
+                General.ingenieur = tab(2)
             Case 2
                 General.choix = CInt(tab(1))
                 If Not IsNumeric(tab(2)) Then
@@ -326,7 +318,7 @@ Module Lecture
                 General.hL = CDbl(tab(4))
             Case 3
                 General.geom = CInt(tab(1))
-                General.nom = CStr(tab(2))
+                General.nom = tab(2)
                 General.nsem = CInt(tab(3))
             Case 4
                 If Not IsNumeric(tab(1)) Then
@@ -367,117 +359,116 @@ Module Lecture
             Case 7
                 General.Ferraillage_haut = CBool(tab(1))
         End Select
-        k += 1
+        n_ligne += 1
         ' Seven rows make up the Geometrie section.
-        If k = 8 Then
-            k = 1
-            choixx = 0
+        If n_ligne = 8 Then
+            n_ligne = 1
+            section = 0
         End If
 
     End Sub
     '-------------------------------------------------------------------------------------------------------------------------------------------------------------------------
     '-----------------Lecture de la charge appliquée sur la semelle----------------------------------------------------------------------------------------------------------
     '------------------------------------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub Charges(ByVal toto As String, ByRef k As Integer, ByRef choixx As Integer)
-        Dim longueur, erzy As Integer
-        Dim ty(10), cop, lamma As Integer
-        Dim point As String
+    Private Sub Charges(ByVal ligne As String, ByRef n_ligne As Integer, ByRef section As Integer)
+        Dim longueur, position As Integer
+        Dim espaces(10), etat, combinaison, mot As Integer
+        Dim reste As String
         Dim tab(10) As String
-        toto = Trim(toto)
-        tab(1) = Left(toto, 1)
-        longueur = CInt(Len(toto))
-        lamma = 0
-        ty(1) = 1
-        tab(1) = toto
+        ligne = Trim(ligne)
+        tab(1) = Left(ligne, 1)
+        longueur = Len(ligne)
+        mot = 0
+        espaces(1) = 1
+        tab(1) = ligne
         ' Same space splitting as in Donnees, with at most ten words.
         Do
-            lamma += 1
-            erzy = InStr(1, tab(lamma), " ", CompareMethod.Binary)
-            ty(lamma) = erzy
-            point = tab(lamma)
-            If erzy <> 0 Then
-                tab(lamma) = Left(point, erzy - 1)
-                tab(lamma + 1) = Right(point, longueur - erzy)
+            mot += 1
+            position = InStr(1, tab(mot), " ", CompareMethod.Binary)
+            espaces(mot) = position
+            reste = tab(mot)
+            If position <> 0 Then
+                tab(mot) = Left(reste, position - 1)
+                tab(mot + 1) = Right(reste, longueur - position)
                 'Suppression de l'éventule espace de fin de mot
-                tab(lamma + 1) = Trim(tab(lamma + 1))
-                longueur = CInt(Len(tab(lamma + 1)))
+                tab(mot + 1) = Trim(tab(mot + 1))
+                longueur = Len(tab(mot + 1))
             End If
-        Loop Until ty(lamma) = 0
+        Loop Until espaces(mot) = 0
         'On distingue les cas Appui gauche et Appui droit
-        If k > 4 Then
-            cop = 2
-        Else : cop = 1
+        If n_ligne > 4 Then
+            etat = 2
+        Else : etat = 1
         End If
-        If k > 4 Then
-            longueur = k - 4
-        Else : longueur = k
+        If n_ligne > 4 Then
+            combinaison = n_ligne - 4
+        Else : combinaison = n_ligne
         End If
         If Not IsNumeric(tab(1)) Then
             Call Verification_point(tab(1))
         End If
-        General.p(cop, longueur) = CDbl(tab(1))
+        General.p(etat, combinaison) = CDbl(tab(1))
         If Not IsNumeric(tab(2)) Then
             Call Verification_point(tab(2))
         End If
-        General.mx(cop, longueur) = CDbl(tab(2))
+        General.mx(etat, combinaison) = CDbl(tab(2))
         If Not IsNumeric(tab(3)) Then
             Call Verification_point(tab(3))
         End If
-        General.mty(cop, longueur) = CDbl(tab(3))
+        General.mty(etat, combinaison) = CDbl(tab(3))
         If Not IsNumeric(tab(4)) Then
             Call Verification_point(tab(4))
         End If
-        General.Hx(cop, longueur) = CDbl(tab(4))
+        General.Hx(etat, combinaison) = CDbl(tab(4))
         If Not IsNumeric(tab(5)) Then
             Call Verification_point(tab(5))
         End If
-        General.Hy(cop, longueur) = CDbl(tab(5))
+        General.Hy(etat, combinaison) = CDbl(tab(5))
         If Not IsNumeric(tab(6)) Then
             Call Verification_point(tab(6))
         End If
 
-        k += 1
-        ' Eight rows: four cases on each of two supports.
-        If k = 9 Then
-            k = 1
-            choixx = 0
+        n_ligne += 1
+        ' Eight rows: combinations 1 to 4 at the ELU, then at the ELS.
+        If n_ligne = 9 Then
+            n_ligne = 1
+            section = 0
         End If
     End Sub 'Charges
 
     '-------------------------------------------------------------------------------------------------------------------------------------------------------------------------
     '------------------------Lecture du sol------------------------------------------------------------------------------------------------------------------------------------
     '------------------------------------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub Sol_tassement(ByVal toto As String, ByRef k As Integer, ByRef choixx As Integer)
-        Dim xo, longueur, gg, erz As Integer
-        Dim rr(15), cad As Integer
+    Private Sub Sol_tassement(ByVal ligne As String, ByRef n_ligne As Integer, ByRef section As Integer)
+        Dim longueur, mot, position, couche As Integer
+        Dim espaces(15) As Integer
         Dim tab(10) As String
-        Dim pon, fr, sl As Double
-        Dim back, li As String
+        Dim reste As String
 
         'On retire les espaces à droites et gauches
-        toto = Trim(toto)
-        tab(1) = Left(toto, 1)
-        longueur = CInt(Len(toto))
-        gg = 0
-        rr(1) = 1
-        tab(1) = toto
+        ligne = Trim(ligne)
+        tab(1) = Left(ligne, 1)
+        longueur = Len(ligne)
+        mot = 0
+        espaces(1) = 1
+        tab(1) = ligne
         'On compte le nombre de mots dans la chaine de caractère
         Do
-            gg += 1
-            erz = InStr(1, tab(gg), " ", CompareMethod.Binary)
-            rr(gg) = erz
-            back = tab(gg)
-            If erz <> 0 Then
-                tab(gg) = Left(back, erz - 1)
-                tab(gg + 1) = Right(back, longueur - erz)
+            mot += 1
+            position = InStr(1, tab(mot), " ", CompareMethod.Binary)
+            espaces(mot) = position
+            reste = tab(mot)
+            If position <> 0 Then
+                tab(mot) = Left(reste, position - 1)
+                tab(mot + 1) = Right(reste, longueur - position)
                 'Suppression de l'éventule espace de fin de mot
-                tab(gg + 1) = Trim(tab(gg + 1))
-                longueur = CInt(Len(tab(gg + 1)))
+                tab(mot + 1) = Trim(tab(mot + 1))
+                longueur = Len(tab(mot + 1))
             End If
-        Loop Until rr(gg) = 0
+        Loop Until espaces(mot) = 0
 
         'Lecture des données
-        Select Case k
+        Select Case n_ligne
             Case 1
                 General.Tass = CBool(tab(1))
             Case 2
@@ -488,36 +479,36 @@ Module Lecture
             Case Else
                 ' Rows 3 to 18 fill layers 1 to 16. Row 3 gives EM(1) and row 18 gives EM(16),
                 ' matching the sixteen lines written.
-                longueur = k - 2
+                couche = n_ligne - 2
                 If Not IsNumeric(tab(1)) Then
                     Call Verification_point(tab(1))
                 End If
-                General.EM(longueur) = CDbl(tab(1))
+                General.EM(couche) = CDbl(tab(1))
                 If Not IsNumeric(tab(2)) Then
                     Call Verification_point(tab(2))
                 End If
-                General.z(longueur) = CDbl(tab(2))
+                General.z(couche) = CDbl(tab(2))
         End Select
 
-        k += 1
+        n_ligne += 1
         ' Eighteen rows: the flag, alpha, then sixteen layers.
-        If k = 19 Then
-            k = 1
-            choixx = 0
+        If n_ligne = 19 Then
+            n_ligne = 1
+            section = 0
         End If
 
     End Sub
     ''' <summary>
     ''' Called only after IsNumeric rejects the text. It turns the first point into a comma so that
-    ''' CDbl, which follows the current culture, can read "12.5" as "12,5". tata is the caller's own
+    ''' CDbl, which follows the current culture, can read "12.5" as "12,5". valeur is the caller's own
     ''' array element, so the next conversion sees the change. A second point is left as it is.
     ''' </summary>
-    Private Sub Verification_point(ByRef tata As String)
+    Private Sub Verification_point(ByRef valeur As String)
         'Permet de vérifier si la valeur est numerique ou pas
-        Dim longueur As Integer
-        longueur = CInt(InStr(1, tata, ".", CompareMethod.Binary))
-        If longueur <> 0 Then
-            Mid(tata, longueur) = ","
+        Dim position As Integer
+        position = InStr(1, valeur, ".", CompareMethod.Binary)
+        If position <> 0 Then
+            Mid(valeur, position) = ","
         End If
     End Sub
 
@@ -527,9 +518,7 @@ Module Lecture
     Public Sub Ecriture_Fichier()
 
         '-----------------------------------Déclaration des variables------------------------------------------------------------------------------------------------------
-        Dim lig, colonne, p, a, t As Integer
-        Dim mom(3) As Integer
-        Dim point(3) As Integer
+        Dim lig, colonne, couche As Integer
 
         Dim fichier As System.IO.StreamWriter
 
@@ -559,9 +548,9 @@ Module Lecture
                 fichier.WriteLine("Geometrie")
                 ' Names may hold spaces or be empty, so a tab parts the fields of this row and of
                 ' the row of nom two lines below, and the reader splits those rows on it.
-                fichier.WriteLine(CStr(General.nomaffaire) & vbTab & CStr(General.ingenieur))
+                fichier.WriteLine(General.nomaffaire & vbTab & General.ingenieur)
                 fichier.WriteLine(CStr(General.choix) & " " & CStr(General.aL) & " " & CStr(General.bL) & " " & CStr(General.hL))
-                fichier.WriteLine(CStr(General.geom) & vbTab & CStr(General.nom) & vbTab & CStr(General.nsem))
+                fichier.WriteLine(CStr(General.geom) & vbTab & General.nom & vbTab & CStr(General.nsem))
                 fichier.WriteLine(CStr(General.pa) & " " & CStr(General.pb) & " " & CStr(General.nbag) & " " & CStr(General.nbap) & " " & CStr(General.Ha))
                 fichier.WriteLine(CStr(General.Voile) & " " & CStr(General.Lvoile) & " " & CStr(General.HAvoile) & " " _
                 & CStr(General.espvoile) & " " & CStr(General.Position_chainage) & " " & CStr(General.Attente) & " " & CStr(General.Rang))
@@ -572,8 +561,8 @@ Module Lecture
 
                 'Ecriture de la charge 
                 fichier.WriteLine("Charges")
-                ' Two supports with four cases each give eight lines. They are written in the
-                ' order Charges reads them: support 1 cases 1 to 4, then support 2.
+                ' Combinations 1 to 4 at the ELU, then at the ELS, give eight lines, written in the
+                ' order Charges reads them.
                 lig = 1
                 Do
                     colonne = 1
@@ -593,11 +582,11 @@ Module Lecture
                 fichier.WriteLine(General.alpha)
                 ' Sixteen layer lines, indices 1 to 16, the count Sol_tassement expects before it
                 ' closes the section.
-                a = 1
+                couche = 1
                 Do
-                fichier.WriteLine(CStr(General.EM(a)) & " " & CStr(General.z(a)))
-                    a += 1
-                Loop Until a = 17
+                fichier.WriteLine(CStr(General.EM(couche)) & " " & CStr(General.z(couche)))
+                    couche += 1
+                Loop Until couche = 17
 
             fichier.Flush()
 
