@@ -1363,8 +1363,8 @@ Module Affichage_Note_de_Calcul
     ''' <summary>
     ''' Writes one body line at size 9 as its own paragraph.
     ''' </summary>
-    Private Sub Affichage(ByVal toto As String)
-        selTextSelectionne.TypeText(toto)
+    Private Sub Affichage(ByVal texte As String)
+        selTextSelectionne.TypeText(texte)
         selTextSelectionne.TypeParagraph()
         ' TypeParagraph leaves the insertion point in a new, empty last paragraph, so Count - 1 is
         ' the paragraph just typed. Every formatting line in this module after a TypeParagraph
@@ -1375,8 +1375,8 @@ Module Affichage_Note_de_Calcul
     ''' <summary>
     ''' Writes one line as its own paragraph, bold at size 10.
     ''' </summary>
-    Private Sub Affichage1(ByVal toto As String)
-        selTextSelectionne.TypeText(toto)
+    Private Sub Affichage1(ByVal texte As String)
+        selTextSelectionne.TypeText(texte)
         selTextSelectionne.TypeParagraph()
         ThisDocument.Paragraphs.Item(ThisDocument.Paragraphs.Count - 1).Range.Font.Size = 10
         ThisDocument.Paragraphs.Item(ThisDocument.Paragraphs.Count - 1).Range.Bold = True
@@ -1385,8 +1385,8 @@ Module Affichage_Note_de_Calcul
     ''' Writes a subheading such as "I-2" at size 9, underlined. Main headings are formatted inline
     ''' instead.
     ''' </summary>
-    Private Sub Affichage2(ByVal toto As String)
-        selTextSelectionne.TypeText(toto)
+    Private Sub Affichage2(ByVal texte As String)
+        selTextSelectionne.TypeText(texte)
         selTextSelectionne.TypeParagraph()
         With ThisDocument.Paragraphs.Item(ThisDocument.Paragraphs.Count - 1)
             .Range.Font.Size = 9

@@ -115,11 +115,11 @@ Module Dispo_constructives
 
         ' Adds a blank paragraph as spacing between blocks.
         selTextSelectionne.TypeText(vbCrLf)
-        Dim toto As String
+        Dim texte As String
 
         'I - Matériaux
-        toto = "I - Matériaux :"
-        selTextSelectionne.TypeText(toto)
+        texte = "I - Matériaux :"
+        selTextSelectionne.TypeText(texte)
         selTextSelectionne.TypeParagraph()
         ThisDocument.Paragraphs(ThisDocument.Paragraphs.Count - 1).Range.Underline = Word.WdUnderline.wdUnderlineSingle
         ThisDocument.Paragraphs(ThisDocument.Paragraphs.Count - 1).Range.Font.Size = 11
@@ -127,8 +127,8 @@ Module Dispo_constructives
         selTextSelectionne.TypeText(vbCrLf)
 
         'Ia - Béton
-        toto = "I-1 - Béton"
-        Affichage2(toto)
+        texte = "I-1 - Béton"
+        Affichage2(texte)
         selTextSelectionne.TypeText(vbCrLf)
 
         ' Numbers are joined with &, so they print in the current culture's format.
@@ -155,8 +155,8 @@ Module Dispo_constructives
         selTextSelectionne.TypeText(vbCrLf)
 
         'Ib - Acier
-        toto = "I-2 - Acier"
-        Affichage2(toto)
+        texte = "I-2 - Acier"
+        Affichage2(texte)
         selTextSelectionne.TypeText(vbCrLf)
 
         'Ic - Acier
@@ -178,8 +178,8 @@ Module Dispo_constructives
         selTextSelectionne.TypeText(vbCrLf)
 
         'Id - Sols
-        toto = "I-3 - Sols"
-        Affichage2(toto)
+        texte = "I-3 - Sols"
+        Affichage2(texte)
         selTextSelectionne.TypeText(vbCrLf)
 
         General.msg = "Résistance de calcul du sol à l'ELU: " & General.q & " MPa"
@@ -196,8 +196,8 @@ Module Dispo_constructives
         selTextSelectionne.TypeText(vbCrLf)
 
         'II - Dispositions geométriques
-        toto = "II - Dispositions géométriques :"
-        selTextSelectionne.TypeText(toto)
+        texte = "II - Dispositions géométriques :"
+        selTextSelectionne.TypeText(texte)
         selTextSelectionne.TypeParagraph()
         ThisDocument.Paragraphs(ThisDocument.Paragraphs.Count - 1).Range.Underline = Word.WdUnderline.wdUnderlineSingle
         ThisDocument.Paragraphs(ThisDocument.Paragraphs.Count - 1).Range.Font.Size = 11
@@ -286,16 +286,16 @@ Module Dispo_constructives
         selTextSelectionne.TypeText(vbCrLf)
 
         'III - Chargements
-        toto = "III - Chargements :"
-        selTextSelectionne.TypeText(toto)
+        texte = "III - Chargements :"
+        selTextSelectionne.TypeText(texte)
         selTextSelectionne.TypeParagraph()
         ThisDocument.Paragraphs(ThisDocument.Paragraphs.Count - 1).Range.Underline = Word.WdUnderline.wdUnderlineSingle
         ThisDocument.Paragraphs(ThisDocument.Paragraphs.Count - 1).Range.Font.Size = 11
         selTextSelectionne.TypeText(vbCrLf)
 
         'IIIa - ELU
-        toto = "3-1 - A l'ELU"
-        Affichage2(toto)
+        texte = "3-1 - A l'ELU"
+        Affichage2(texte)
         selTextSelectionne.TypeText(vbCrLf)
 
         Dim j As Integer
@@ -318,8 +318,8 @@ Module Dispo_constructives
         selTextSelectionne.TypeText(vbCrLf)
 
         'IIIb - ELS
-        toto = "3-2 - A l'ELS"
-        Affichage2(toto)
+        texte = "3-2 - A l'ELS"
+        Affichage2(texte)
         selTextSelectionne.TypeText(vbCrLf)
 
         ' An ELS list whose first N is 0 gets an explanatory line. The ELU list above has no such
@@ -346,8 +346,8 @@ Module Dispo_constructives
     ''' <summary>
     ''' Body line in 9 pt.
     ''' </summary>
-    Private Sub Affichage(ByVal toto As String)
-        selTextSelectionne.TypeText(toto)
+    Private Sub Affichage(ByVal texte As String)
+        selTextSelectionne.TypeText(texte)
         selTextSelectionne.TypeParagraph()
         ThisDocument.Paragraphs(ThisDocument.Paragraphs.Count - 1).Range.Font.Size = 9
     End Sub
@@ -355,8 +355,8 @@ Module Dispo_constructives
     ''' <summary>
     ''' Bold 10 pt line.
     ''' </summary>
-    Private Sub Affichage1(ByVal toto As String)
-        selTextSelectionne.TypeText(toto)
+    Private Sub Affichage1(ByVal texte As String)
+        selTextSelectionne.TypeText(texte)
         selTextSelectionne.TypeParagraph()
         ThisDocument.Paragraphs(ThisDocument.Paragraphs.Count - 1).Range.Font.Size = 10
         ThisDocument.Paragraphs(ThisDocument.Paragraphs.Count - 1).Range.Bold = True
@@ -365,8 +365,8 @@ Module Dispo_constructives
     ''' <summary>
     ''' Underlined 9 pt sub-heading.
     ''' </summary>
-    Private Sub Affichage2(ByVal toto As String)
-        selTextSelectionne.TypeText(toto)
+    Private Sub Affichage2(ByVal texte As String)
+        selTextSelectionne.TypeText(texte)
         selTextSelectionne.TypeParagraph()
         With ThisDocument.Paragraphs(ThisDocument.Paragraphs.Count - 1)
             .Range.Font.Size = 9

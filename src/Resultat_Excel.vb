@@ -297,23 +297,23 @@ Module Resultat_Excel
     ''' Strips folder and extension, e.g. "C:\x\plan.txt" becomes "plan". Without a dot Left gets -1
     ''' and throws; the catch leaves the name with its extension.
     ''' </summary>
-    Private Sub Lecture_chaine(ByRef toto As String)
+    Private Sub Lecture_chaine(ByRef chemin As String)
         Try
             Dim longch As Integer
             Dim longch_inv As Integer
             Dim position As Integer
 
-            toto = Trim(toto)
-            longch = Len(toto)
-            position = InStrRev(toto, "\")
+            chemin = Trim(chemin)
+            longch = Len(chemin)
+            position = InStrRev(chemin, "\")
             longch = longch - position
-            toto = Right(toto, longch)
+            chemin = Right(chemin, longch)
 
-            longch_inv = Len(toto)
-            position = InStrRev(toto, ".")
+            longch_inv = Len(chemin)
+            position = InStrRev(chemin, ".")
             longch = longch_inv - position
             longch = longch_inv - longch - 1
-            toto = Left(toto, longch)
+            chemin = Left(chemin, longch)
         Catch ex As Exception
         End Try
 
