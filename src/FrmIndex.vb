@@ -26,7 +26,7 @@ Public Class FrmIndex
     ''' If reponse is already Yes, the question is not asked a second time. End stops the process at
     ''' once, so other open forms do not run their closing handlers.
     ''' </summary>
-    Private Sub frmdon_closed(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub FrmIndex_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         If reponse = vbYes Then
             e.Cancel = False
             End
@@ -47,7 +47,7 @@ Public Class FrmIndex
     ''' The general reset runs before Initialisation, which sets the default HA bar range. The
     ''' splash screen is modal, so the form appears only after it is closed.
     ''' </summary>
-    Private Sub frmDon_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmIndex_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Execution d'une procédure de mise a zero générale
         Mise_a_zero_generale()
@@ -63,18 +63,7 @@ Public Class FrmIndex
     ''' whether to continue.
     ''' </summary>
     Private Sub verification()
-        Dim msg As String
-        Dim quoi As MsgBoxStyle
-        Dim icone As MsgBoxStyle
-        Dim titre As String
-        Dim i As Integer
-
-        quoi = MsgBoxStyle.Critical
-        icone = MsgBoxStyle.Information
-        titre = "Semelle BA : données"
         verif = True
-
-        i = 0
     End Sub
 
     Private Sub NouveauProjetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NouveauProjetToolStripMenuItem.Click
@@ -225,8 +214,6 @@ Public Class FrmIndex
 
     Private Sub mnuCalcul_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCalcul.Click
 
-        Dim verif As Boolean = True
-        Dim Path As String
         Dim retour As Integer
         Dim erreur As Exception
 
@@ -236,7 +223,6 @@ Public Class FrmIndex
         End If
         '-----------------------------------------------------------
         'Execution de programme
-        Path = Directory.GetParent(Directory.GetCurrentDirectory()).ToString
         Try
             'Remise à zéro de toutes les valeurs de calcul
             Mise_a_zero_valeurs_de_calcul()
@@ -362,26 +348,25 @@ Public Class FrmIndex
         Dim pdial As New PrintDialog
         pdial.Document = pdoc
         If pdial.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim PrinterName As String = pdoc.PrinterSettings.PrinterName
             pdoc.Print()
             pdoc.Dispose()
             pdial.Dispose()
         End If
     End Sub
     ''' <summary>
-    ''' Replaces toto in place with the text after the last backslash. For example,
+    ''' Replaces chemin in place with the text after the last backslash. For example,
     ''' D:\proj\data\Ex1.txt gives Ex1.txt: length 21 minus position 13 leaves 8 characters. With no
     ''' backslash, InStrRev returns 0 and the whole trimmed string is kept. An empty string stays
     ''' empty.
     ''' </summary>
-    Private Sub Lecture_chaine(ByRef toto As String)
+    Private Sub Lecture_chaine(ByRef chemin As String)
         Dim p, pos As Integer
         Try
-            toto = Trim(toto)
-            p = Len(toto)
-            pos = InStrRev(toto, "\")
+            chemin = Trim(chemin)
+            p = Len(chemin)
+            pos = InStrRev(chemin, "\")
             p = p - pos
-            toto = Microsoft.VisualBasic.Right(toto, p)
+            chemin = Microsoft.VisualBasic.Right(chemin, p)
         Catch err As Exception
             'Execution en cas d'erreur
         End Try
