@@ -292,12 +292,12 @@ Module Calcul
         ' Clears the per-combination arrays first, so that a run stopped early leaves none of its
         ' values to the envelope in Calcul_Semel_ELU. hld is not cleared.
         ReDim asah(4), asbh(4), asa(4), Asb(4), calc(2, 4), tau(4)
-        ' For fc = 25, gamab = 1.5, fe = 500 and gamas = 1.15, this gives fb ≈ 14.17, ft = 2.1,
+        ' For fc = 25, gamaB = 1.5, fe = 500 and gamaS = 1.15, this gives fb ≈ 14.17, ft = 2.1,
         ' taul = 0.75 and fs ≈ 434.8.
-        fb = 0.85 * fc / gamab
+        fb = 0.85 * fc / gamaB
         ft = 0.06 * fc + 0.6
-        taul = 0.045 * fc / gamab
-        fs = fe / gamas
+        taul = 0.045 * fc / gamaB
+        fs = fe / gamaS
         ' The effective depth is d = h - d17, with d17 equal to the cover enr plus 0.01.
         d17 = enr + 0.01
 
@@ -773,7 +773,7 @@ Module Calcul
 
     ''' <summary>
     ''' Beyond 0.25·(la + laa + d) of eccentricity, the whole load is the shear; otherwise a share
-    ''' based on the reduced width is used. Vulim is taken per metre for walls and over laaa + d
+    ''' based on the reduced width is used. vulim is taken per metre for walls and over laaa + d
     ''' otherwise. Declining to continue sets lire = 1.
     ''' </summary>
     Private Sub Verification_Effort_Tranchant(ByVal la#, ByVal laa#, ByVal Ex() As Double, ByVal laaa#, ByRef lire%, ByVal N_comb%, ByRef atb0st() As Double)
@@ -785,12 +785,11 @@ Module Calcul
         End If
 
         If geom = 2 Then
-            ' gamaB and gamab are the same variable, since Visual Basic names ignore case.
-            Vulim = 0.2 * d * fc / (gamaB * 2)
+            vulim = 0.2 * d * fc / (gamaB * 2)
         Else
-            Vulim = 0.2 * (laaa + d) * d * fc / (gamab * 2)
+            vulim = 0.2 * (laaa + d) * d * fc / (gamaB * 2)
         End If
-        If Vu < Vulim Then
+        If Vu < vulim Then
             atb0st(N_comb) = 0
         Else
             msg1 = "Nécessité d'acier d'effort tranchant dans la semelle." _
@@ -802,7 +801,7 @@ Module Calcul
             End If
 
             ' A zero entry for a combination means it needs no shear steel.
-            atb0st(N_comb) = Vulim * gamas / (fe * d)
+            atb0st(N_comb) = vulim * gamaS / (fe * d)
         End If
     End Sub
 
@@ -1222,10 +1221,10 @@ Module Calcul
                     Case 6, 7
                         ' Fixed dimensions are only checked, never enlarged.
                         Call Contrainte_Sol_ELU(N_comb, Ssol, eA, eb)
-                        If Ssol > Qu * Q Then lire = 1
+                        If Ssol > Qu * q Then lire = 1
                         Exit Sub
                     Case Else
-                        Do While Ssol > Qu * Q
+                        Do While Ssol > Qu * q
                             Select Case choix
                                 Case 1
                                     a = a + 0.05 : b = b + 0.05
@@ -1251,10 +1250,10 @@ Module Calcul
             Case 2, 3
                 Select Case choix
                     Case 3, 7 'Applique double debord//Filante double debord
-                        If Ssol > Qu * Q Then lire = 1
+                        If Ssol > Qu * q Then lire = 1
                         Exit Sub
                     Case Else 'applique et filante simple
-                        Do While Ssol > Qu * Q
+                        Do While Ssol > Qu * q
                             Select Case choix
                                 Case 1
                                     a = a + 0.05
@@ -1283,7 +1282,7 @@ Module Calcul
         Select Case choix
             Case 6, 7
                 Call Contrainte_Sol_ELU(n_comb, ba1, eA, eb)
-                If ba1 > Qu * Q Then lire = 1
+                If ba1 > Qu * q Then lire = 1
                 Exit Sub
             Case 1 To 5
                 'initialisation A et B à grande valeur
@@ -1295,7 +1294,7 @@ Module Calcul
                     Do
                         Call Calc_Hauteur_Semel(lire)
                         Call Contrainte_Sol_ELU(n_comb, ba1, eA, eb)
-                        If ba1 <= Qu * Q Then
+                        If ba1 <= Qu * q Then
                             '2-e- Déterminer S, la surface de base de la semelle
                             If a * b * h < S Then
                                 S = a * b * h
@@ -1307,11 +1306,11 @@ Module Calcul
                         b = b + 0.05
                     Loop While b <= bL
                     ' Ends once a has reached aL and the pressure still fails.
-                    If (ba1 > Qu * Q) And (a = aL) Then Exit Do
+                    If (ba1 > Qu * q) And (a = aL) Then Exit Do
                     a = a + 0.05
                 Loop While a <= aL
 
-                If S = 10000 And ba1 > Qu * Q Then
+                If S = 10000 And ba1 > Qu * q Then
                     lire = 1
                     Exit Sub
                 End If
@@ -1558,8 +1557,8 @@ Module Calcul
                             & vbCr & vbLf & "du TS nécessite des crochets. Voulez-vous continuer le calcul" _
                             & vbCr & vbLf & "(réponse=Oui) ou revenir aux données de calcul (réponse=Non) ?"
                     c = MsgBox(msg, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Module de calcul")
-                    ' 7 is the MsgBox result for No (vbNo). Answering No stops the run.
-                    If c = 7 Then
+                    ' Answering No stops the run.
+                    If c = vbNo Then
                         lire = 1
                         Exit Sub
                     End If
@@ -1614,7 +1613,7 @@ Module Calcul
     ''' Example: with b = 2 and hf = 1, slice 1 spans 1 to 2 and slice 16 spans 16 to 17.
     ''' </summary>
     Private Sub Calcul_tassement()
-        Dim Aire() As Double = New Double(16) {}, D1 As Double, EF() As Double = New Double(16) {}, i As Integer, j As Integer, jm As Integer, jp As Integer, K As Double, lj As Integer, NN As Integer, rap As Double, Sm As Double, w As Double, wb As Double, wm2 As Double, wm3 As Double, wp3 As Double, xv As Double, xmo2 As Double, xme3 As Double, xp3 As Double, xpo2 As Double, y As Double, zb As Double
+        Dim Aire(16) As Double, D1 As Double, EF(16) As Double, i As Integer, j As Integer, jm As Integer, jp As Integer, K As Double, lj As Integer, NN As Integer, rap As Double, Sm As Double, w As Double, wb As Double, wm2 As Double, wm3 As Double, wp3 As Double, xv As Double, xmo2 As Double, xme3 As Double, xp3 As Double, xpo2 As Double, y As Double, zb As Double
         St = 0 : Sc = 0 : Sd = 0
         For i = 1 To 16
             Aire(i) = 0

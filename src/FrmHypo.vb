@@ -42,12 +42,12 @@ Public Class FrmHypo
 
     Private Sub CBoxSemelle_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBoxSemelle.SelectedIndexChanged
 
-        ' The combo index maps to Geom as index + 1 (0 gives 1, 1 gives 2, 2 gives 3). Both
+        ' The combo index maps to geom as index + 1 (0 gives 1, 1 gives 2, 2 gives 3). Both
         ' chaining radios are cleared on every change, so the chaining position has to be chosen
         ' again after a type change.
         Select Case CBoxSemelle.SelectedIndex
             Case 0 ' semelle rectangulaire sous poteau
-                Geom = 1
+                geom = 1
                 ' Rang is reset only for the rectangular footing under a column, as Lecture also
                 ' does.
                 Rang = 0
@@ -60,7 +60,7 @@ Public Class FrmHypo
                 RbtnMur.Checked = False
 
             Case 1 'type semelle filante sous mur
-                Geom = 2
+                geom = 2
                 RbtnChoix3.Enabled = False
                 RbtnChoix4.Enabled = False
                 RbtnChoix5.Enabled = False
@@ -71,7 +71,7 @@ Public Class FrmHypo
             ' Only this type shows the chaining position group. Verification rejects it while
             ' neither position is checked.
             Case 2 'type chainage filante
-                Geom = 3
+                geom = 3
                 RbtnChoix3.Enabled = False
                 RbtnChoix4.Enabled = False
                 RbtnChoix5.Enabled = False
@@ -254,9 +254,8 @@ Public Class FrmHypo
         nomaffaire = TextnomAffaire.Text
         ingenieur = Textingenieur.Text
 
-        ' Subtracting -1 adds 1, so no selection (-1) gives 0 and the three list entries give 1 to
-        ' 3.
-        Select Case CBoxSemelle.SelectedIndex - -1
+        ' No selection (-1) gives 0, and the three list entries give 1 to 3.
+        Select Case CBoxSemelle.SelectedIndex + 1
             Case 0
                 geom = 0
             Case 1

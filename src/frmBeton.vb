@@ -90,7 +90,7 @@ Public Class frmBeton
     ''' Runs when the button is checked, by the mouse or the keyboard, and clears the box for fresh
     ''' input; Affichage fills it after checking the button.
     ''' </summary>
-    Private Sub RbtnAutre_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles RbtnAutre.CheckedChanged
+    Private Sub RbtnAutre_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RbtnAutre.CheckedChanged
 
         If RbtnAutre.Checked = True Then
             TextEnr.Text = ""
