@@ -33,7 +33,6 @@ Public Class frmDessin
         Dim dlg_impression As New PrintDialog()
         dlg_impression.Document = pdoc
         If dlg_impression.ShowDialog() = DialogResult.OK Then
-            Dim str_imprimante As String = pdoc.PrinterSettings.PrinterName
             AddHandler pdoc.PrintPage, AddressOf pdoc_PrintPage
             pdoc.Print()
             pdoc.Dispose()
@@ -50,23 +49,11 @@ Public Class frmDessin
     End Sub
 
     Private Sub Imp_Dessin(ByVal ge As System.Drawing.Graphics)
-        Dim ext, ex1 As Single
-        Dim nsa, nsb, vnsa, vnsb As Integer
-        Dim vlcinfb As Single
         Dim pena As System.Drawing.Pen = New System.Drawing.Pen(Drawing.Color.Black, 0.1)
         Dim Pinceau As New System.Drawing.SolidBrush(Color.Black)
         Dim police As Font = New Font("Times New Roman", 12, FontStyle.Bold)
         ' Drawing units on the printed page are millimetres.
         ge.PageUnit = GraphicsUnit.Millimeter
-
-        'Largeur et de la hauteur de la zone trace dessin
-        Dim width As Single
-        Dim height As Single
-        Dim vmargex As Single
-        Dim vmargey As Single
-        Dim tx As SizeF
-        Dim vcoefh, vcoefw, vcoef, vsize, vcoefp As Single
-        Dim page As System.Windows.Forms.PageSetupDialog
 
     End Sub
 
@@ -98,9 +85,8 @@ Public Class frmDessin
         Dim Gespa As Integer() = {200, 300, 300, 300, 300, 300, 300, 200, 150, 100, 100}
         ' geom 1 is an isolated footing and geom 2 or 3 a strip footing. Any other value draws
         ' nothing.
-        Dim req As Integer = General.geom - 1
-        Select Case req
-            Case 0, 1, 2
+        Select Case General.geom
+            Case 1, 2, 3
 
                 'Largeur et de la hauteur de la zone trace dessin
                 gr_l = Me.Width
@@ -182,7 +168,7 @@ Public Class frmDessin
                         End If
                     Case Else
                         'type d'attentes 
-                        Dim gec As Integer = General.Rang - 2 + 1
+                        Dim gec As Integer = General.Rang - 1
                         gs = gr_phia / (gec)
                         For i = 1 To gec - 1
                             ' Inner starter bars span from grnrh above the footing down to
