@@ -4,7 +4,6 @@ Module Resultat_Excel
 
     Public Sub Affichage_Resultats_Excel()
         Dim Aci As Double, Aci1 As Double
-        Dim volf As Double, volf1 As Double
         Dim cofp As Double, cofp1 As Double
         Dim cofs As Double, cofs1 As Double
 
@@ -23,14 +22,13 @@ Module Resultat_Excel
         'Selection de la feuille dans laquelle on va écire les résultats
         oXL.ActiveWorkbook.Worksheets("1").Select()
 
-        Dim dAci, dAci1, dvolf, dvolf1, dcofp, dcofp1, dcofs, dcofs1, pdeb, pep, nsem, ddens As String
+        Dim dAci, dAci1, dcofs, dcofs1, pdeb, pep, dnsem As String
         Dim dxl(10) As String
         Dim dxl1(10) As String
         Dim dpHA(10) As String
         Dim dpHA1(10) As String
-        Dim dSdens, dutot, dutot1, dvbp, dvbp1, dvolp, dvolp1, dvols, dvols1, dvolt, dvolt1 As String
+        Dim dSdens, dutot, dutot1, dvbp, dvbp1, dvols, dvols1, dvolt, dvolt1 As String
         Dim i As Integer
-        Dim dens As Double
         ' Index 0 is unused; slots 1 to 10 match General.dio(1) to dio(10).
         Dim xl(10) As Double
         Dim pHA(10) As Double
@@ -58,7 +56,6 @@ Module Resultat_Excel
             xl(i) = 0
             pHA(i) = 0
         Next i
-        volf = 0
         'appel du s/p de calcul du métré
 
         Calcul_metre(Aci, vols1, Aci1, cofs1, volp1, cofp1, vbp1, volt1, utot1, vols, cofs, Sdens, volp, cofp, vbp, volt, utot, xl, pHA, xl1, pHA1)
@@ -66,23 +63,16 @@ Module Resultat_Excel
         '=============================================================
         'Affections pour affichage rapide  des résultats
         '=============================================================
-        nsem = Format(General.nsem, "#0")
+        dnsem = Format(General.nsem, "#0")
         dvols = Format(vols, "#0.00")
         dAci = Format(Aci, "#0.00")
         dcofs = Format(cofs, "#0.00")
         dSdens = Format(Sdens, "#0.00")
-        dvolp = Format(volp, "#0.00")
-        dvolf = Format(volf, "#0.00")
-        dcofp = Format(cofp, "#0.00")
-        ddens = Format(dens, "#0.00")
         dvbp = Format(vbp, "#0.00")
         dvolt = Format(volt, "#0.00")
         dvols1 = Format(vols1, "#0.00")
         dAci1 = Format(Aci1, "#0.00")
         dcofs1 = Format(cofs1, "#0.00")
-        dvolp1 = Format(volp1, "#0.00")
-        dvolf1 = Format(volf1, "#0.00")
-        dcofp1 = Format(cofp1, "#0.00")
         dvbp1 = Format(vbp1, "#0.00")
         dvolt1 = Format(volt1, "#0.00")
         dutot1 = Format(utot1, "#0.00")
@@ -114,7 +104,7 @@ Module Resultat_Excel
             .cells(7 + 4, 6).Value = dvbp
             .cells(7 + 4, 7).Value = dvolt
             If General.nsem > 1 Then
-                .cells(8 + 4, 1).Value = "Pour " & nsem & " semelles"
+                .cells(8 + 4, 1).Value = "Pour " & dnsem & " semelles"
                 .cells(8 + 4, 2).Value = dvols1
                 .cells(8 + 4, 3).Value = dAci1
                 .cells(8 + 4, 4).Value = dcofs1
@@ -166,7 +156,7 @@ Module Resultat_Excel
             .cells(17, 13).Value = dutot
             'Pour NSEMELLES
             If General.nsem > 1 Then
-                .cells(18, 1).Value = "Pour " & nsem & " semelles"
+                .cells(18, 1).Value = "Pour " & dnsem & " semelles"
                 .cells(18, 3).Value = dxl1(1)
                 .cells(19, 3).Value = dpHA1(1)
                 .cells(18, 4).Value = dxl1(2)
