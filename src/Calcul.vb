@@ -1352,7 +1352,7 @@ Module Calcul
         Dim phy() As Single = {1.19, 1.88, 2.57, 2.83, 3.85, 4.24, 5.03, 6.36, 2.57, 3.85, 6.36} 'section réelle d'acier
         'pour un décimètre d'espacement
         Dim Psy() As Single = {1.19, 1.28, 1.28, 1.28, 1.28, 1.68, 1.68, 2.51, 2.57, 3.85, 6.36}
-        Dim psi As Integer = 0
+        Dim reponse As Integer = 0
         Select Case geom
             Case 1
                 tap(1) = False : tap(2) = False
@@ -1372,8 +1372,8 @@ Module Calcul
                     If nbLit = 1 And tap(1) = False Then
                         msg = "Vous avez spécifié une solution à 1 lit, or, aprés calcul," & vbCr & vbLf & "2 lits de TS sont nécessaires. Voulez-vous continuer le calcul avec 2 lits " _
                         & vbCr & vbLf & "(réponse=Oui) ou revenir aux données de calcul (réponse=Non) ?"
-                        psi = MsgBox(msg, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Module de calcul")
-                        If psi = vbYes Then
+                        reponse = MsgBox(msg, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Module de calcul")
+                        If reponse = vbYes Then
                             e1 = 0 : nbLit = 2
                         Else
                             lire = 1
@@ -1447,8 +1447,8 @@ Module Calcul
                     If nbLit = 1 And tap(1) = False Then
                         msg = "Vous avez spécifié une solution à 1 lit, or, aprés calcul," & vbCr & vbLf & "2 lits de TS sont nécessaires. Voulez-vous continuer le calcul avec 2 lits " _
                         & vbCr & vbLf & "(réponse=Oui) ou revenir aux données de calcul (réponse=Non) ?"
-                        psi = MsgBox(msg, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Module de calcul")
-                        If psi = vbYes Then
+                        reponse = MsgBox(msg, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Module de calcul")
+                        If reponse = vbYes Then
                             e1 = 0 : nbLit = 2
                         Else
                             lire = 1
