@@ -159,15 +159,15 @@ Module Affichage_Note_de_Calcul
         Dim AsAh As Single
         Dim as2v1, as2v2, as2v As Double
         Dim AsBh As Single
-        Dim AS1, as1h, as1b, as1bh As Double
+        Dim momentA, momentB, AS1, as1h, as1b, as1bh As Double
         Dim bn As Boolean
 
-        Dim espaceS, espaceSv, espaceA, spaceA, spaceB As String
+        Dim espaceS, espaceSv, theoriqueA, theoriqueB As String
         Dim sectionA, sectionB, sectionAh, sectionBh As String
         Dim sNbarA, sNbarB, sNbarAh, sNbarBh, sNbha As String
         Dim phiAmm, phiBmm, phiAhmm, phiBhmm As String
-        Dim longueurV, longueur As String
-        Dim longueurCh, longueurCv As String
+        Dim sectionPrevueB, sectionPrevueA As String
+        Dim sectionPrevueAh, sectionPrevueBh As String
         Dim longueurA, longueurB As String
         Dim phiV, espV As String
         Dim sNtaumax, sTaumax, sTaul, sTaull, Vuvar, vulimvar As String
@@ -176,7 +176,7 @@ Module Affichage_Note_de_Calcul
         Dim texte As String
         Dim bp As Boolean
         Dim c As Integer
-        Dim phis, phisv As String
+        Dim tassementConsolidation, tassementDeviatorique, tassementTotal As String
         Dim Be As Single
         Dim sigsp, limiteBe As String
 
@@ -384,8 +384,8 @@ Module Affichage_Note_de_Calcul
         'AS1 (nombre,section en m2 puis mm2) suivant a et b en cm2
         as2 = CSng(nbarA * phiA ^ 2.0# * Math.PI / 4.0#)
         as2v = CSng(nbarB * phib ^ 2.0# * Math.PI / 4.0#)
-        longueur = Format(as2 * 10000.0#, "#0.00")
-        longueurV = Format(as2v * 10000.0#, "#0.00")
+        sectionPrevueA = Format(as2 * 10000.0#, "#0.00")
+        sectionPrevueB = Format(as2v * 10000.0#, "#0.00")
 
         'espacement ds la semelle
         espaceS = Format(espa * 100.0#, "#0.0")
@@ -398,14 +398,15 @@ Module Affichage_Note_de_Calcul
         phiAmm = Format(phiA * 1000.0#, "##")
         phiBmm = Format(phib * 1000.0#, "##")
 
-        ' AS1 and as1h take the maximum moments ms1 for the governing combinations only when the
-        ' beam method (calcc = 2) applies in that direction. When it does not, they stay at 0.
+        ' momentA and momentB take the maximum moments ms1 for the governing combinations only
+        ' when the beam method (calcc = 2) applies in that direction. When it does not, they stay
+        ' at 0.
         If calcc(1) = 2.0# And calcc(2) = 2.0# Then
-            AS1 = ms1(nasacomb)              ' pour a
-            as1h = ms1(nasbcomb)             'pour b
+            momentA = ms1(nasacomb)              ' pour a
+            momentB = ms1(nasbcomb)             'pour b
         Else
-            If calcc(1) = 2.0# Then AS1 = ms1(nasacomb) 'pour a
-            If calcc(2) = 2.0# Then as1h = ms1(nasbcomb) 'pour b
+            If calcc(1) = 2.0# Then momentA = ms1(nasacomb) 'pour a
+            If calcc(2) = 2.0# Then momentB = ms1(nasbcomb) 'pour b
         End If
 
         ' F_p holds values for columns 1..4 only. nsmax, nasacomb and nasbcomb must fall within
@@ -426,19 +427,19 @@ Module Affichage_Note_de_Calcul
                                     bv = nomST(NLit_TS(1))
                                     ' From here on, as2 and as2v switch units. They hold the mesh
                                     ' table values in cm2/m rather than the bar areas in m2
-                                    ' computed above, and longueur and longueurV are formatted
-                                    ' from them directly, with no factor of 10000.
+                                    ' computed above, and sectionPrevueA and sectionPrevueB are
+                                    ' formatted from them directly, with no factor of 10000.
                                     as2 = sp(NLit_TS(1))              'ne marche qu'avec des acier en TS !!!!!!!!!!!!!
-                                    longueur = Format(as2, "#0.00")
+                                    sectionPrevueA = Format(as2, "#0.00")
                                     as2v = spb(NLit_TS(1))
-                                    longueurV = Format(as2v, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
                                     texte = "Suivant méthode des bielles :"
                                     Affichage(texte)
                                     texte = " charge verticale maximale = " & F_p(1, nsmax) & " MN"
                                     Affichage(texte)
                                     texte = " Soit // à A : As = " & sectionA & " cm2 et // à B : As = " & sectionB & " cm2"
                                     Affichage(texte)
-                                    bv = "---> prévu un treillis soudés:" & bv & " (//A  " & longueur & " cm2/m et //B " & longueurV & " cm2/m)"
+                                    bv = "---> prévu un treillis soudés:" & bv & " (//A  " & sectionPrevueA & " cm2/m et //B " & sectionPrevueB & " cm2/m)"
                                     Affichage(bv)
                                     ' The mesh area per metre is multiplied by the width across
                                     ' which it is laid. Steel parallel to A spans b, and steel
@@ -446,9 +447,9 @@ Module Affichage_Note_de_Calcul
                                     ' gives 3.86 cm2.
                                     as2 *= b
                                     as2v *= a
-                                    longueur = Format(as2, "#0.00")
-                                    longueurV = Format(as2v, "#0.00")
-                                    bv = "pour un total de " & longueur & " cm2 //A et " & longueurV & " cm2 //B"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
+                                    bv = "pour un total de " & sectionPrevueA & " cm2 //A et " & sectionPrevueB & " cm2 //B"
                                     Affichage(bv)
                                     ' The reinforcing bars are mentioned only when nbarB is
                                     ' nonzero. They are not added to the totals printed in this
@@ -469,32 +470,32 @@ Module Affichage_Note_de_Calcul
                                     Affichage(bv)
                                     bv = nomST(NLit_TS(2))                                 'premières dimensions de TS       
                                     as2 = sp(NLit_TS(2))                                   'ne marche qu'avec des acier TS             au niveau a
-                                    longueur = Format(as2, "#0.00")
+                                    sectionPrevueA = Format(as2, "#0.00")
                                     as2v = spb(NLit_TS(2))                                 'ne marche qu'avec des acier en TS           !!!!!!!!!!!!!au niveau b
                                     as21 = as2
                                     as2v1 = as2v
-                                    longueur = Format(as2, "#0.00")
-                                    longueurV = Format(as2v, "#0.00")
-                                    bv = " premier lit: " & bv & " (//A  " & longueur & " cm2/m et //B " & longueurV & " cm2/m)"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
+                                    bv = " premier lit: " & bv & " (//A  " & sectionPrevueA & " cm2/m et //B " & sectionPrevueB & " cm2/m)"
                                     Affichage(bv)
                                     bv = nomST(NLit_TS(3))                             'deuxièmes dimensions de TS      
                                     as2 = sp(NLit_TS(3))                               'ne marche qu'avec des acier en TS   sections pour deuxieme lit     au niveau a
-                                    longueur = Format(as2, "#0.00")
+                                    sectionPrevueA = Format(as2, "#0.00")
                                     as2v = spb(NLit_TS(3))                             'ne marche qu'avec des acier en TS  :  !!!!!!!!!!!!section pour deuxieme lit   au niveau b
                                     as22 = as2
                                     as2v2 = as2v
-                                    longueur = Format(as2, "#0.00")
-                                    longueurV = Format(as2v, "#0.00")
-                                    bv = " deuxième lit: " & bv & " (//A  " & longueur & " cm2/m et //B " & longueurV & " cm2/m)"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
+                                    bv = " deuxième lit: " & bv & " (//A  " & sectionPrevueA & " cm2/m et //B " & sectionPrevueB & " cm2/m)"
                                     Affichage(bv)
                                     ' The two mesh layers are added per metre before multiplying
                                     ' by the width. For example, (2.57 + 3.85) x 1.50 gives 9.63
                                     ' cm2 parallel to A.
                                     as2 = (as21 + as22) * b
                                     as2v = (as2v1 + as2v2) * a
-                                    longueur = Format(as2, "#0.00")
-                                    longueurV = Format(as2v, "#0.00")
-                                    bv = "pour un total de " & longueur & " cm2 //A et " & longueurV & " cm2 //B"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
+                                    bv = "pour un total de " & sectionPrevueA & " cm2 //A et " & sectionPrevueB & " cm2 //B"
                                     Affichage(bv)
                             End Select
 
@@ -503,13 +504,13 @@ Module Affichage_Note_de_Calcul
                             Affichage(bv)
                             bv = " charge verticale maximale = " & F_p(1, nsmax) & " MN"
                             Affichage(bv)
-                            ' longueur and longueurV still hold the bar areas in cm2 computed
-                            ' before the branch.
-                            bv = " Soit suivant a : As = " & sectionA & " cm2 ---> prévu " & sNbarA & " HA " & phiAmm & "  soit ( " & longueur & " cm2)"
+                            ' sectionPrevueA and sectionPrevueB still hold the bar areas in cm2
+                            ' computed before the branch.
+                            bv = " Soit suivant a : As = " & sectionA & " cm2 ---> prévu " & sNbarA & " HA " & phiAmm & "  soit ( " & sectionPrevueA & " cm2)"
                             Affichage(bv)
                             bv = "                  espacement entre aciers : " & espaceS & " cm"
                             Affichage(bv)
-                            bv = "        suivant b : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & "  soit ( " & longueurV & " cm2)"
+                            bv = "        suivant b : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & "  soit ( " & sectionPrevueB & " cm2)"
                             Affichage(bv)
                             bv = "                  espacement entre aciers : " & espaceSv & " cm"
                             Affichage(bv)
@@ -520,17 +521,17 @@ Module Affichage_Note_de_Calcul
                             Select Case nbLit
                                 Case 1
                                     as2 = sp(NLit_TS(1))
-                                    longueur = Format(as2, "#0.00")
+                                    sectionPrevueA = Format(as2, "#0.00")
                                     as2v = spb(NLit_TS(1))
-                                    longueurV = Format(as2v, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
                                     bv = "Suivant méthode des bielles :"
                                     Affichage(bv)
                                     bv = " charge verticale maximale = " & F_p(1, nsmax) & " MN/ml"
                                     Affichage(bv)
                                     bv = nomST(NLit_TS(1))
-                                    bv = " Soit suivant a : As = " & sectionA & " cm2/ml ---> prévu un treillis soudé  " & bv & " ( " & longueur & " cm2/m)"
+                                    bv = " Soit suivant a : As = " & sectionA & " cm2/ml ---> prévu un treillis soudé  " & bv & " ( " & sectionPrevueA & " cm2/m)"
                                     Affichage(bv)
-                                    bv = " Dans le sens de la longueur de la semelle, le treillis soudé est filant et représente une section de " & longueurV & " cm2/m"
+                                    bv = " Dans le sens de la longueur de la semelle, le treillis soudé est filant et représente une section de " & sectionPrevueB & " cm2/m"
                                     Affichage(bv)
                                     If nbarB <> 0 Then
                                         bv = "Renforcé par " & sNbarB & " HA" & phiBmm & " filant."
@@ -545,13 +546,13 @@ Module Affichage_Note_de_Calcul
                                     Affichage(bv)
                                     bv = nomST(NLit_TS(2))                            'premières dimensions
                                     as2 = sp(NLit_TS(2))                              'sections pour premier lit de TS
-                                    longueur = Format(as2, "#0.00")
-                                    bv = " premier lit: " & bv & " ( " & longueur & " cm2/m)"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    bv = " premier lit: " & bv & " ( " & sectionPrevueA & " cm2/m)"
                                     Affichage(bv)
                                     bv = nomST(NLit_TS(3))                           'deuxièmes dimensions
                                     as2 = sp(NLit_TS(3))                             'sections pour deuxieme lit de TS
-                                    longueur = Format(as2, "#0.00")
-                                    bv = " deuxième lit: " & bv & " ( " & longueur & " cm2/m)"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    bv = " deuxième lit: " & bv & " ( " & sectionPrevueA & " cm2/m)"
                                     Affichage(bv)
                                     bv = " Dans le sens de la longueur de la semelle, les treillis soudés sont superposés et filants."
                                     Affichage(bv)
@@ -562,35 +563,35 @@ Module Affichage_Note_de_Calcul
                             Affichage(bv)
                             bv = " charge verticale maximale = " & F_p(1, nsmax) & " MN/ml"
                             Affichage(bv)
-                            bv = " Soit suivant a : As = " & sectionA & " cm2/ml" & " ---> prévu " & sNbarA & " HA " & phiAmm & " /ml ( " & longueur & " cm2/ml)"
+                            bv = " Soit suivant a : As = " & sectionA & " cm2/ml" & " ---> prévu " & sNbarA & " HA " & phiAmm & " /ml ( " & sectionPrevueA & " cm2/ml)"
                             Affichage(bv)
                             bv = "                  espacement entre aciers : " & espaceS & " cm"
                             Affichage(bv)
-                            bv = "        suivant b : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & "  soit ( " & longueurV & " cm2)"
+                            bv = "        suivant b : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & "  soit ( " & sectionPrevueB & " cm2)"
                             Affichage(bv)
                             bv = "                  espacement entre aciers : " & espaceSv & " cm"
                             Affichage(bv)
                     End Select
 
                 ' For an unreinforced footing, the only steel is the tie, and sectionB is the
-                ' value compared. With mesh, longueurV is the section per metre from sp times the
-                ' width a.
+                ' value compared. With mesh, sectionPrevueB is the section per metre from sp times
+                ' the width a.
                 Case 3        '(semelle non armée --> filante avec section acier= section de chainage
                     Select Case Type_acier
                         Case 1       'acier TS
                             as2 = sp(NLit_TS(1)) * a
-                            longueurV = Format(as2, "#0.00")
+                            sectionPrevueB = Format(as2, "#0.00")
                             bv = "Chainage de principe suivant article 2,53 du DTU 13.12 :"
                             Affichage(bv)
                             bv = nomST(NLit_TS(1))
-                            bv = " Soit : As = " & sectionB & " cm2 ---> prévu un treillis soudé  " & bv & " ( " & longueurV & " cm2 sur la largeur de la semelle)"
+                            bv = " Soit : As = " & sectionB & " cm2 ---> prévu un treillis soudé  " & bv & " ( " & sectionPrevueB & " cm2 sur la largeur de la semelle)"
                             Affichage(bv)
                         Case 2       'acier FeE 400
                             bv = "Chainage de principe suivant article 2,53 du DTU 13.12 :"
                             Affichage(bv)
-                            ' For bars, longueurV keeps the bar area from nbarB and phib formatted
-                            ' before the branch.
-                            bv = " Soit : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & " ( " & longueurV & " cm2)"
+                            ' For bars, sectionPrevueB keeps the bar area from nbarB and phib
+                            ' formatted before the branch.
+                            bv = " Soit : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & " ( " & sectionPrevueB & " cm2)"
                             Affichage(bv)
                     End Select
             End Select
@@ -604,22 +605,22 @@ Module Affichage_Note_de_Calcul
                                 Case 1
                                     bv = nomST(NLit_TS(1))
                                     as2 = sp(NLit_TS(1))              'ne marche qu'avec des acier en TS !!!!!!!!!!!!!
-                                    longueur = Format(as2, "#0.00")
+                                    sectionPrevueA = Format(as2, "#0.00")
                                     as2v = spb(NLit_TS(1))
-                                    longueurV = Format(as2v, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
                                     bo = "Suivant méthode des bielles :"
                                     Affichage(bo)
                                     bo = " charge verticale maximale = " & F_p(1, nsmax) & " MN"
                                     Affichage(bo)
                                     bo = " Soit // à A : As = " & sectionA & " cm2 et // à B : As = " & sectionB & " cm2"
                                     Affichage(bo)
-                                    bo = "---> prévu un treillis soudés:" & bv & " (//A  " & longueur & " cm2/m et //B " & longueurV & " cm2/m)"
+                                    bo = "---> prévu un treillis soudés:" & bv & " (//A  " & sectionPrevueA & " cm2/m et //B " & sectionPrevueB & " cm2/m)"
                                     Affichage(bo)
                                     as2 *= b
                                     as2v *= a
-                                    longueur = Format(as2, "#0.00")
-                                    longueurV = Format(as2v, "#0.00")
-                                    bo = "pour un total de " & longueur & " cm2 //A et " & longueurV & " cm2 //B"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
+                                    bo = "pour un total de " & sectionPrevueA & " cm2 //A et " & sectionPrevueB & " cm2 //B"
                                     Affichage(bo)
                                     If nbarB <> 0 Then
                                         bo = "Renforcé par " & sNbarB & " HA" & phiBmm & " filant."
@@ -639,24 +640,24 @@ Module Affichage_Note_de_Calcul
                                     as2v = spb(NLit_TS(2))                                 'ne marche qu'avec des acier en TS           !!!!!!!!!!!!!au niveau b
                                     as21 = as2
                                     as2v1 = as2v
-                                    longueur = Format(as2, "#0.00")
-                                    longueurV = Format(as2v, "#0.00")
-                                    bo = " premier lit: " & bv & " (//A  " & longueur & " cm2/m et //B " & longueurV & " cm2/m)"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
+                                    bo = " premier lit: " & bv & " (//A  " & sectionPrevueA & " cm2/m et //B " & sectionPrevueB & " cm2/m)"
                                     Affichage(bo)
                                     bv = nomST(NLit_TS(3))                             'deuxièmes dimensions de TS      
                                     as2 = sp(NLit_TS(3))                               'ne marche qu'avec des acier en TS   sections pour deuxieme lit     au niveau a
                                     as2v = spb(NLit_TS(3))                             'ne marche qu'avec des acier en TS  :  !!!!!!!!!!!!section pour deuxieme lit   au niveau b
                                     as22 = as2
                                     as2v2 = as2v
-                                    longueur = Format(as2, "#0.00")
-                                    longueurV = Format(as2v, "#0.00")
-                                    bo = " deuxième lit: " & bv & " (//A  " & longueur & " cm2/m et //B " & longueurV & " cm2/m)"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
+                                    bo = " deuxième lit: " & bv & " (//A  " & sectionPrevueA & " cm2/m et //B " & sectionPrevueB & " cm2/m)"
                                     Affichage(bo)
                                     as2 = (as21 + as22) * b
                                     as2v = (as2v1 + as2v2) * a
-                                    longueur = Format(as2, "#0.00")
-                                    longueurV = Format(as2v, "#0.00")
-                                    bo = "pour un total de " & longueur & " cm2 //A et " & longueurV & " cm2 //B"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
+                                    bo = "pour un total de " & sectionPrevueA & " cm2 //A et " & sectionPrevueB & " cm2 //B"
                                     Affichage(bo)
                             End Select
 
@@ -665,12 +666,12 @@ Module Affichage_Note_de_Calcul
                             ' and the strut method for the other. When both are 2, direction A is
                             ' printed as the beam-method one.
                             If calcc(1) = 2.0# Then
-                                sigsp = Format(AS1, "#0.000")
+                                sigsp = Format(momentA, "#0.000")
                                 bo = "Suivant méthode des poutres pour les aciers // à A:"
                                 Affichage(bo)
                                 bo = " Moment Max. suivant a = " & sigsp & " MN.m"
                                 Affichage(bo)
-                                bo = " Soit suivant a : As = " & sectionA & " cm2 ---> prévu " & sNbarA & " HA " & phiAmm & "  soit ( " & longueur & " cm2)"
+                                bo = " Soit suivant a : As = " & sectionA & " cm2 ---> prévu " & sNbarA & " HA " & phiAmm & "  soit ( " & sectionPrevueA & " cm2)"
                                 Affichage(bo)
                                 bo = "                  espacement entre aciers : " & espaceS & " cm"
                                 Affichage(bo)
@@ -681,17 +682,17 @@ Module Affichage_Note_de_Calcul
                                 ' from nsmax.
                                 bo = " charge verticale maximale = " & F_p(1, nasbcomb) & " MN"
                                 Affichage(bo)
-                                bo = " Soit suivant B : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & "  soit ( " & longueurV & " cm2)"
+                                bo = " Soit suivant B : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & "  soit ( " & sectionPrevueB & " cm2)"
                                 Affichage(bo)
                                 bo = "                  espacement entre aciers : " & espaceSv & " cm"
                                 Affichage(bo)
                             Else
-                                sigsp = Format(as1h, "#0.000")
+                                sigsp = Format(momentB, "#0.000")
                                 bo = "Suivant méthode des poutres pour les aciers // à B:"
                                 Affichage(bo)
                                 bo = " Moment Max. suivant b = " & sigsp & " MN.m"
                                 Affichage(bo)
-                                bo = " Soit suivant B : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & "  soit ( " & longueurV & " cm2)"
+                                bo = " Soit suivant B : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & "  soit ( " & sectionPrevueB & " cm2)"
                                 Affichage(bo)
                                 bo = "                  espacement entre aciers : " & espaceSv & " cm"
                                 Affichage(bo)
@@ -699,7 +700,7 @@ Module Affichage_Note_de_Calcul
                                 Affichage(bo)
                                 bo = " charge verticale maximale = " & F_p(1, nasacomb) & " MN"
                                 Affichage(bo)
-                                bo = " Soit suivant A : As = " & sectionA & " cm2 ---> prévu " & sNbarA & " HA " & phiAmm & "  soit ( " & longueur & " cm2)"
+                                bo = " Soit suivant A : As = " & sectionA & " cm2 ---> prévu " & sNbarA & " HA " & phiAmm & "  soit ( " & sectionPrevueA & " cm2)"
                                 Affichage(bo)
                                 bo = "                  espacement entre aciers : " & espaceS & " cm"
                                 Affichage(bo)
@@ -707,25 +708,25 @@ Module Affichage_Note_de_Calcul
                     End Select
 
                 Case 2     '(semelle filante)
-                    ' For strip footings, only the moment along a (AS1) is printed. AS1 holds a
-                    ' value only when calcc(1) = 2.
-                    sigsp = Format(AS1, "#0.000")
+                    ' For strip footings, only the moment along a (momentA) is printed. momentA
+                    ' holds a value only when calcc(1) = 2.
+                    sigsp = Format(momentA, "#0.000")
                     Select Case Type_acier
                         Case 1     'acier TS
                             Select Case nbLit
                                 Case 1
                                     bv = nomST(NLit_TS(1))
                                     as2 = sp(NLit_TS(1))              'ne marche qu'avec des acier en TS !!!!!!!!!!!!!
-                                    longueur = Format(as2, "#0.00")
+                                    sectionPrevueA = Format(as2, "#0.00")
                                     as2v = spb(NLit_TS(1))
-                                    longueurV = Format(as2v, "#0.00")
+                                    sectionPrevueB = Format(as2v, "#0.00")
                                     bv = "Suivant méthode des poutres pour les aciers // à A:"
                                     Affichage(bv)
                                     bv = " Moment Max. suivant a = " & sigsp & " MN.m/ml"
                                     Affichage(bv)
-                                    bv = " Soit suivant a : As = " & sectionA & " cm2/ml" & " ---> prévu un treillis soudé  " & nomST(NLit_TS(1)) & " ( " & longueur & " cm2/m)"
+                                    bv = " Soit suivant a : As = " & sectionA & " cm2/ml" & " ---> prévu un treillis soudé  " & nomST(NLit_TS(1)) & " ( " & sectionPrevueA & " cm2/m)"
                                     Affichage(bv)
-                                    bv = " Dans le sens de la longueur de la semelle, le treillis soudé est filant et représente une section de " & longueurV & " cm2/m"
+                                    bv = " Dans le sens de la longueur de la semelle, le treillis soudé est filant et représente une section de " & sectionPrevueB & " cm2/m"
                                     Affichage(bv)
                                     If nbarB <> 0 Then
                                         bv = "Renforcé par " & sNbarB & " HA" & phiBmm & " filant."
@@ -740,13 +741,13 @@ Module Affichage_Note_de_Calcul
                                     Affichage(bv)
                                     bv = nomST(NLit_TS(2))                            'premières dimensions
                                     as2 = sp(NLit_TS(2))                              'sections pour premier lit de TS
-                                    longueur = Format(as2, "#0.00")
-                                    bv = " premier lit: " & bv & " ( " & longueur & " cm2/m)"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    bv = " premier lit: " & bv & " ( " & sectionPrevueA & " cm2/m)"
                                     Affichage(bv)
                                     bv = nomST(NLit_TS(3))                           'deuxièmes dimensions
                                     as2 = sp(NLit_TS(3))                             'sections pour deuxieme lit de TS
-                                    longueur = Format(as2, "#0.00")
-                                    bv = " deuxième lit: " & bv & " ( " & longueur & " cm2/m)"
+                                    sectionPrevueA = Format(as2, "#0.00")
+                                    bv = " deuxième lit: " & bv & " ( " & sectionPrevueA & " cm2/m)"
                                     Affichage(bv)
                                     bv = " Dans le sens de la longueur de la semelle, les treillis soudés sont superposés et filants."
                                     Affichage(bv)
@@ -760,13 +761,13 @@ Module Affichage_Note_de_Calcul
                             Affichage(bv)
                             bv = " Moment Max. suivant a = " & sigsp & " MN.m"
                             Affichage(bv)
-                            bv = " Soit suivant A : As = " & sectionA & " cm2 ---> prévu " & sNbarA & " HA " & phiAmm & "  soit ( " & longueur & " cm2)"
+                            bv = " Soit suivant A : As = " & sectionA & " cm2 ---> prévu " & sNbarA & " HA " & phiAmm & "  soit ( " & sectionPrevueA & " cm2)"
                             Affichage(bv)
                             bv = "                  espacement entre aciers : " & espaceS & " cm"
                             Affichage(bv)
                             bv = " Dans le sens de la longueur de la semelle, les aciers sont filants."
                             Affichage(bv)
-                            bv = " Soit suivant B : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & "  soit ( " & longueurV & " cm2)"
+                            bv = " Soit suivant B : As = " & sectionB & " cm2 ---> prévu " & sNbarB & " HA " & phiBmm & "  soit ( " & sectionPrevueB & " cm2)"
                             Affichage(bv)
                             bv = "                  espacement entre aciers : " & espaceSv & " cm"
                             Affichage(bv)
@@ -868,8 +869,8 @@ Module Affichage_Note_de_Calcul
         'AS1 (nombre,section en m2 puis mm2) suivant a et b en cm2
         AsAh = CSng(nbarAh * phiAh ^ 2.0# * Math.PI / 4.0#)
         AsBh = CSng(nbarBh * phiBh ^ 2.0# * Math.PI / 4.0#)
-        longueurCh = Format(AsAh * 10000, "###.00")
-        longueurCv = Format(AsBh * 10000, "###.00")
+        sectionPrevueAh = Format(AsAh * 10000, "###.00")
+        sectionPrevueBh = Format(AsBh * 10000, "###.00")
 
         'nombre de barres
         phiAhmm = Format(phiAh * 1000.0#, "###.00")
@@ -924,14 +925,14 @@ Module Affichage_Note_de_Calcul
             ' comparison above appears.
             Select Case geom
                 Case 1
-                    bv = " Section Acier supérieur suivant A : As = " & sectionAh & " cm2 ---> prévu " & sNbarAh & " HA " & phiAhmm & "  soit ( " & longueurCh & " cm2)"
+                    bv = " Section Acier supérieur suivant A : As = " & sectionAh & " cm2 ---> prévu " & sNbarAh & " HA " & phiAhmm & "  soit ( " & sectionPrevueAh & " cm2)"
                     Affichage(bv)
-                    bv = "Section Acier supérieur suivant B : As = " & sectionBh & " cm2 ---> prévu " & sNbarBh & " HA " & phiBhmm & "  soit ( " & longueurCv & " cm2)"
+                    bv = "Section Acier supérieur suivant B : As = " & sectionBh & " cm2 ---> prévu " & sNbarBh & " HA " & phiBhmm & "  soit ( " & sectionPrevueBh & " cm2)"
                     Affichage(bv)
                 Case 2
-                    bv = " Section Acier supérieur suivant A : As = " & sectionAh & " cm2 ---> prévu " & sNbarAh & " HA " & phiAhmm & "  soit ( " & longueurCh & " cm2)"
+                    bv = " Section Acier supérieur suivant A : As = " & sectionAh & " cm2 ---> prévu " & sNbarAh & " HA " & phiAhmm & "  soit ( " & sectionPrevueAh & " cm2)"
                     Affichage(bv)
-                    bv = "Section Acier supérieur suivant B : As = " & sectionBh & " cm2 ---> prévu " & sNbarBh & " HA " & phiBhmm & "  soit ( " & longueurCv & " cm2)"
+                    bv = "Section Acier supérieur suivant B : As = " & sectionBh & " cm2 ---> prévu " & sNbarBh & " HA " & phiBhmm & "  soit ( " & sectionPrevueBh & " cm2)"
                     Affichage(bv)
 
             End Select
@@ -1157,16 +1158,12 @@ Module Affichage_Note_de_Calcul
                 bv = "Fissuration non préjudiciable . Pas de majoration de la section d'acier ."
                 Affichage(bv)
             Case 2
-                ' AS1 and as1h are reused here. The moments they held for section I-2 are
-                ' overwritten, so this block must stay after I-2. Dividing assa by 1.1 recovers
-                ' the steel area before the 10% increase. For example, assa = 5.50 cm2 gives 5.00,
-                ' printed as "5.00 x 1.10 = 5.50".
+                ' Dividing assa by 1.1 recovers the steel area before the 10% increase. For example,
+                ' assa = 5.50 cm2 gives 5.00, printed as "5.00 x 1.10 = 5.50".
                 AS1 = assa / 1.1
                 as1h = assb / 1.1
-                ' espaceS and spaceA are reused to hold the theoretical areas in cm2. The bar
-                ' spacings they held earlier are no longer printed after section I-2.
-                espaceS = Format(AS1 * 10000.0#, "##0.00")
-                spaceA = Format(as1h * 10000.0#, "##0.00")
+                theoriqueA = Format(AS1 * 10000.0#, "##0.00")
+                theoriqueB = Format(as1h * 10000.0#, "##0.00")
                 Select Case Type_acier
                     Case 1          'acier TS
                         Select Case nbLit
@@ -1176,7 +1173,7 @@ Module Affichage_Note_de_Calcul
                                 Else
                                     as2 = sp(NLit_TS(1)) * b
                                 End If
-                                longueur = Format(as2, "#0.00")
+                                sectionPrevueA = Format(as2, "#0.00")
                                 as2v = spb(NLit_TS(1)) * a
                                 If nbarB <> 0 Then
                                     ' as2v is in cm2 here while the bar area is in m2. The mesh
@@ -1187,16 +1184,16 @@ Module Affichage_Note_de_Calcul
                                     as2v = (as2v / 10000.0#) + nbarB * phib ^ 2 * Math.PI / 4.0#
                                     as2v = as2v * 10000
                                 End If
-                                longueurV = Format(as2v, "#0.00")
+                                sectionPrevueB = Format(as2v, "#0.00")
                                 bo = "Fissuration préjudiciable . Majoration des sections d'acier de 10% ."
                                 Affichage(bo)
                                 bo = "Aciers suivant coté A :"
                                 Affichage(bo)
-                                bv = "acier théorique = " & espaceS & " x 1.10 = " & sectionA & " < acier prévu = " & longueur
+                                bv = "acier théorique = " & theoriqueA & " x 1.10 = " & sectionA & " < acier prévu = " & sectionPrevueA
                                 Affichage(bv)
                                 bo = "Aciers suivant coté B :"
                                 Affichage(bo)
-                                bv = "acier théorique = " & spaceA & " x 1.10 = " & sectionB & " < acier prévu = " & longueurV
+                                bv = "acier théorique = " & theoriqueB & " x 1.10 = " & sectionB & " < acier prévu = " & sectionPrevueB
                                 Affichage(bv)
 
                             Case 2        ' cas avec 2 couches de treillis soudés
@@ -1215,17 +1212,17 @@ Module Affichage_Note_de_Calcul
                                     as2 = sp(NLit_TS(3)) * b + as2
                                 End If
                                 as2v = spb(NLit_TS(3)) * a + as2v
-                                longueur = Format(as2, "#0.00")
-                                longueurV = Format(as2v, "#0.00")
+                                sectionPrevueA = Format(as2, "#0.00")
+                                sectionPrevueB = Format(as2v, "#0.00")
                                 bo = "Fissuration préjudiciable . Majoration des sections d'acier de 10% ."
                                 Affichage(bo)
                                 bo = "Aciers suivant coté A :"
                                 Affichage(bo)
-                                bv = "acier théorique = " & espaceS & " x 1.10 = " & sectionA & " < acier prévu = " & longueur
+                                bv = "acier théorique = " & theoriqueA & " x 1.10 = " & sectionA & " < acier prévu = " & sectionPrevueA
                                 Affichage(bv)
                                 bo = "Aciers suivant coté B :"
                                 Affichage(bo)
-                                bv = "acier théorique = " & spaceA & " x 1.10 = " & sectionB & " < acier prévu = " & longueurV
+                                bv = "acier théorique = " & theoriqueB & " x 1.10 = " & sectionB & " < acier prévu = " & sectionPrevueB
                                 Affichage(bv)
                         End Select
 
@@ -1234,17 +1231,17 @@ Module Affichage_Note_de_Calcul
                         ' This does not depend on the values left in as2 and as2v by section I-2.
                         as2 = nbarA * phiA ^ 2.0# * Math.PI / 4.0#
                         as2v = nbarB * phib ^ 2.0# * Math.PI / 4.0#
-                        longueur = Format(as2 * 10000.0#, "##0.00")
-                        longueurV = Format(as2v * 10000.0#, "##0.00")
+                        sectionPrevueA = Format(as2 * 10000.0#, "##0.00")
+                        sectionPrevueB = Format(as2v * 10000.0#, "##0.00")
                         bo = "Fissuration préjudiciable . Majoration des sections d'acier de 10% ."
                         Affichage(bo)
                         bo = "Aciers suivant coté A :"
                         Affichage(bo)
-                        bv = "acier théorique = " & espaceS & " x 1.10 = " & sectionA & " < acier prévu = " & longueur
+                        bv = "acier théorique = " & theoriqueA & " x 1.10 = " & sectionA & " < acier prévu = " & sectionPrevueA
                         Affichage(bv)
                         bo = "Aciers suivant coté B :"
                         Affichage(bo)
-                        bv = "acier théorique = " & spaceA & " x 1.10 = " & sectionB & " < acier prévu = " & longueurV
+                        bv = "acier théorique = " & theoriqueB & " x 1.10 = " & sectionB & " < acier prévu = " & sectionPrevueB
                         Affichage(bv)
                 End Select
 
@@ -1253,8 +1250,8 @@ Module Affichage_Note_de_Calcul
                 ' 6.00 cm2 gives 4.00, printed as "4.00 x 1.50 = 6.00".
                 as1b = assa / 1.5
                 as1bh = assb / 1.5
-                espaceA = Format(as1b * 10000.0#, "##0.00")
-                spaceB = Format(as1bh * 10000.0#, "##0.00")
+                theoriqueA = Format(as1b * 10000.0#, "##0.00")
+                theoriqueB = Format(as1bh * 10000.0#, "##0.00")
                 Select Case Type_acier
                     Case 1            'acier TS
                         Select Case nbLit
@@ -1264,7 +1261,7 @@ Module Affichage_Note_de_Calcul
                                 Else
                                     as2 = sp(NLit_TS(1)) * b
                                 End If
-                                longueur = Format(as2, "#0.00")
+                                sectionPrevueA = Format(as2, "#0.00")
                                 as2v = spb(NLit_TS(1)) * a
                                 If nbarB <> 0 Then
                                     ' This is the same cm2 to m2 to cm2 round trip as in the 10%
@@ -1273,16 +1270,16 @@ Module Affichage_Note_de_Calcul
                                     as2v = (as2v / 10000.0#) + nbarB * phib ^ 2 * Math.PI / 4.0#
                                     as2v = as2v * 10000
                                 End If
-                                longueurV = Format(as2v, "#0.00")
+                                sectionPrevueB = Format(as2v, "#0.00")
                                 bo = "Fissuration trés préjudiciable . Majoration des sections d'acier de 50% ."
                                 Affichage(bo)
                                 bo = "Aciers suivant coté A :"
                                 Affichage(bo)
-                                bv = "acier théorique = " & espaceA & " x 1.50 = " & sectionA & " < acier prévu = " & longueur
+                                bv = "acier théorique = " & theoriqueA & " x 1.50 = " & sectionA & " < acier prévu = " & sectionPrevueA
                                 Affichage(bv)
                                 bo = "Aciers suivant coté B :"
                                 Affichage(bo)
-                                bv = "acier théorique = " & spaceB & " x 1.50 = " & sectionB & " < acier prévu = " & longueurV
+                                bv = "acier théorique = " & theoriqueB & " x 1.50 = " & sectionB & " < acier prévu = " & sectionPrevueB
                                 Affichage(bv)
 
                             Case 2 ' cas avec 2 couches de treillis soudés
@@ -1292,33 +1289,33 @@ Module Affichage_Note_de_Calcul
                                     as2 = (sp(NLit_TS(2)) + sp(NLit_TS(3))) * b
                                 End If
                                 as2v = (spb(NLit_TS(2)) + spb(NLit_TS(3))) * a
-                                longueur = Format(as2, "#0.00")
-                                longueurV = Format(as2v, "#0.00")
+                                sectionPrevueA = Format(as2, "#0.00")
+                                sectionPrevueB = Format(as2v, "#0.00")
                                 bo = "Fissuration trés préjudiciable . Majoration des sections d'acier de 50% ."
                                 Affichage(bo)
                                 bo = "Aciers suivant coté A :"
                                 Affichage(bo)
-                                bv = "acier théorique = " & espaceA & " x 1.50 = " & sectionA & " < acier prévu = " & longueur
+                                bv = "acier théorique = " & theoriqueA & " x 1.50 = " & sectionA & " < acier prévu = " & sectionPrevueA
                                 Affichage(bv)
                                 bo = "Aciers suivant coté B :"
                                 Affichage(bo)
-                                bv = "acier théorique = " & spaceB & " x 1.50 = " & sectionB & " < acier prévu = " & longueurV
+                                bv = "acier théorique = " & theoriqueB & " x 1.50 = " & sectionB & " < acier prévu = " & sectionPrevueB
                                 Affichage(bv)
                         End Select
                     Case 2
                         as2 = nbarA * phiA ^ 2.0# * Math.PI / 4.0#
                         as2v = nbarB * phib ^ 2.0# * Math.PI / 4.0#
-                        longueur = Format(as2 * 10000.0#, "##0.00")
-                        longueurV = Format(as2v * 10000.0#, "##0.00")
+                        sectionPrevueA = Format(as2 * 10000.0#, "##0.00")
+                        sectionPrevueB = Format(as2v * 10000.0#, "##0.00")
                         bo = "Fissuration trés préjudiciable . Majoration des sections d'acier de 50% ."
                         Affichage(bo)
                         bo = "Aciers suivant coté A :"
                         Affichage(bo)
-                        bv = "acier théorique = " & espaceA & " x 1.50 = " & sectionA & " < acier prévu = " & longueur
+                        bv = "acier théorique = " & theoriqueA & " x 1.50 = " & sectionA & " < acier prévu = " & sectionPrevueA
                         Affichage(bv)
                         bo = "Aciers suivant coté B :"
                         Affichage(bo)
-                        bv = "acier théorique = " & spaceB & " x 1.50 = " & sectionB & " < acier prévu = " & longueurV
+                        bv = "acier théorique = " & theoriqueB & " x 1.50 = " & sectionB & " < acier prévu = " & sectionPrevueB
                         Affichage(bv)
                 End Select
         End Select
@@ -1333,22 +1330,21 @@ Module Affichage_Note_de_Calcul
         selTextSelectionne.TypeText(vbCrLf)
 
         ' The settlements are in m and are shown in mm with no decimals. For example, Sc = 0.0123
-        ' gives "12". phis holds the consolidation settlement, phisv the deviatoric one, and
-        ' longueur the total.
+        ' gives "12".
         If Not Tass Then
             bv = "Aucun calcul de tassement effectué."
             Affichage(bv)
         Else        'tassement approximatif
-            phisv = Format(Sd * 1000.0#, "##0")
-            phis = Format(Sc * 1000.0#, "##0")
-            longueur = Format(St * 1000.0#, "##0")
+            tassementDeviatorique = Format(Sd * 1000.0#, "##0")
+            tassementConsolidation = Format(Sc * 1000.0#, "##0")
+            tassementTotal = Format(St * 1000.0#, "##0")
             bv = "L'évaluation des tassements est réalisé à partir des essais pressiométriques suivant les prescriptions du DTU 13.12."
             Affichage(bv)
-            bv = "Le tassement de consolidation est égal à " & phis & " mm."
+            bv = "Le tassement de consolidation est égal à " & tassementConsolidation & " mm."
             Affichage(bv)
-            bv = "Le tassement déviatorique est égal à " & phisv & " mm."
+            bv = "Le tassement déviatorique est égal à " & tassementDeviatorique & " mm."
             Affichage(bv)
-            bv = "Le tassement total est égal à " & longueur & " mm."
+            bv = "Le tassement total est égal à " & tassementTotal & " mm."
             Affichage(bv)
         End If
 
