@@ -18,30 +18,31 @@ Public Class frmGeom
 	''' geom selects the layout: 1 is a column, and 2 and 3 are a wall.
 	''' </summary>
 	Private Sub affichage()
-		Dim ua As String
-		Dim uhtrou2 As String
-		Dim udzacier As String
-		Dim udlacier As String
-		Dim ua3 As String
-		Dim ua1 As String
-		Dim ue2 As String
-		Dim ue1 As String
+		Dim uesp As String
+		Dim unbag As String
+		Dim udiametre As String
+		Dim unbap As String
+		Dim ulvoile As String
+		Dim upb As String
+		Dim upa As String
+		Dim ulcinf As String
+		Dim ulcsup As String
 		' For example, pa = 0.3 m is shown as "30".
-		ua1 = VB.Format(pa * 100, "#0")
-		ua3 = VB.Format(pb * 100, "#0")
-		udzacier = VB.Format(Ha * 1000, "#0")
-		udlacier = VB.Format(nbap, "#0")
-		uhtrou2 = VB.Format(nbag, "#0")
+		upa = VB.Format(pa * 100, "#0")
+		upb = VB.Format(pb * 100, "#0")
+		udiametre = VB.Format(Ha * 1000, "#0")
+		unbap = VB.Format(nbap, "#0")
+		unbag = VB.Format(nbag, "#0")
 		
 		' Lap lengths keep one decimal, so 0.165 m is shown as "16.5".
-		ue1 = VB.Format(lcsup * 100, "##0.0")
-		ue2 = VB.Format(lcinf * 100, "##0.0")
+		ulcsup = VB.Format(lcsup * 100, "##0.0")
+		ulcinf = VB.Format(lcinf * 100, "##0.0")
 		
-		textpa.Text = ua1
-		textpb.Text = ua3
-		textha.Text = udzacier
-		textnbag.Text = uhtrou2
-		textnbap.Text = udlacier
+		textpa.Text = upa
+		textpb.Text = upb
+		textha.Text = udiametre
+		textnbag.Text = unbag
+		textnbap.Text = unbap
 		' The offset boxes and both offset check boxes are always cleared and disabled on load,
 		' whatever was entered before.
 		textexpot.Text = ""
@@ -67,11 +68,11 @@ Public Class frmGeom
 				Textesp.Text = ""
 				TextLvoile.Text = ""
 				
-				textpa.Text = ua1
-				textpb.Text = ua3
-				textnbap.Text = udlacier
-				textnbag.Text = uhtrou2
-				textha.Text = udzacier
+				textpa.Text = upa
+				textpb.Text = upb
+				textnbap.Text = unbap
+				textnbag.Text = unbag
+				textha.Text = udiametre
 				
 				RbtnAttenteOui.Enabled = False
 				RbtnAttenteNon.Enabled = False
@@ -85,27 +86,27 @@ Public Class frmGeom
 				framevoile.Enabled = True
 				
 				' With the "###" format a zero value shows as an empty box, not "0".
-				udlacier = VB.Format(Lvoile * 100, "###")
-				TextLvoile.Text = udlacier
+				ulvoile = VB.Format(Lvoile * 100, "###")
+				TextLvoile.Text = ulvoile
 				
 				Select Case Voile
 					' A reinforced concrete wall here always shows starter bars as present,
 					' whatever Attente holds.
 					Case 1 'Attente btn voile BA
 						RbtnAttenteOui.Checked = True
-						udzacier = VB.Format(HAvoile * 1000, "###")
-						udlacier = VB.Format(Lvoile * 100, "###")
-						ua = VB.Format(espvoile * 100, "###")
-						TextHavoile.Text = udzacier
+						udiametre = VB.Format(HAvoile * 1000, "###")
+						ulvoile = VB.Format(Lvoile * 100, "###")
+						uesp = VB.Format(espvoile * 100, "###")
+						TextHavoile.Text = udiametre
 						ListMur.SetSelected(0, True)
-						Textesp.Text = ua
+						Textesp.Text = uesp
 						If Rang = 1 Then
 							Rbtn1rang.Checked = True
 						Else
 							Rbtn2rang.Checked = True
 						End If
-						Textlcsup.Text = ue1
-						Textlcinf.Text = ue2
+						Textlcsup.Text = ulcsup
+						Textlcinf.Text = ulcinf
 						
 						Textlcsup.Enabled = True
 						Textlcinf.Enabled = True
@@ -113,29 +114,29 @@ Public Class frmGeom
 						
 					Case 2
 						If Not (Attente) Then RbtnAttenteNon.Checked = True
-						udzacier = VB.Format(HAvoile * 1000, "###")
-						udlacier = VB.Format(Lvoile * 100, "###")
-						ua = VB.Format(espvoile * 100, "###")
-						TextHavoile.Text = udzacier
+						udiametre = VB.Format(HAvoile * 1000, "###")
+						ulvoile = VB.Format(Lvoile * 100, "###")
+						uesp = VB.Format(espvoile * 100, "###")
+						TextHavoile.Text = udiametre
 						ListMur.SetSelected(1, True)
-						Textesp.Text = ua
-						TextLvoile.Text = udlacier
+						Textesp.Text = uesp
+						TextLvoile.Text = ulvoile
 						
 					Case 3
 						If Not (Attente) Then RbtnAttenteNon.Checked = True
-						udlacier = VB.Format(Lvoile * 100, "###")
+						ulvoile = VB.Format(Lvoile * 100, "###")
 						ListMur.SetSelected(2, True)
 						TextHavoile.Text = ""
 						Textesp.Text = ""
-						TextLvoile.Text = udlacier
+						TextLvoile.Text = ulvoile
 						
 					Case 4
 						If Not (Attente) Then RbtnAttenteNon.Checked = True
-						udlacier = VB.Format(Lvoile * 100, "###")
+						ulvoile = VB.Format(Lvoile * 100, "###")
 						ListMur.SetSelected(3, True)
 						TextHavoile.Text = ""
 						Textesp.Text = ""
-						TextLvoile.Text = udlacier
+						TextLvoile.Text = ulvoile
 				End Select
 				' Column boxes are blanked, so lecture reads them as 0.
 				textpa.Text = ""
@@ -148,8 +149,8 @@ Public Class frmGeom
 				FramePoteau.Enabled = False
 				framevoile.Enabled = True
 				
-				udlacier = VB.Format(Lvoile * 100, "###")
-				TextLvoile.Text = udlacier
+				ulvoile = VB.Format(Lvoile * 100, "###")
+				TextLvoile.Text = ulvoile
 				
 				Select Case Voile
 					Case 1, 2 'Choix d'un type de BA
@@ -169,19 +170,19 @@ Public Class frmGeom
 							Textlcinf.Enabled = False
 						Else
 							RbtnAttenteOui.Checked = True
-							udzacier = VB.Format(HAvoile * 1000, "###")
-							udlacier = VB.Format(Lvoile * 100, "###")
-							ua = VB.Format(espvoile * 100, "###")
-							TextHavoile.Text = udzacier
-							Textesp.Text = ua
+							udiametre = VB.Format(HAvoile * 1000, "###")
+							ulvoile = VB.Format(Lvoile * 100, "###")
+							uesp = VB.Format(espvoile * 100, "###")
+							TextHavoile.Text = udiametre
+							Textesp.Text = uesp
 							
 							If Rang = 1 Then
 								Rbtn1rang.Checked = True
 							Else
 								Rbtn2rang.Checked = True
 							End If
-							Textlcsup.Text = ue1
-							Textlcinf.Text = ue2
+							Textlcsup.Text = ulcsup
+							Textlcinf.Text = ulcinf
 							
 							Textlcsup.Enabled = True
 							Textlcinf.Enabled = True
@@ -377,7 +378,7 @@ Public Class frmGeom
 	End Sub
 	
 	Private Sub lecture()
-		Dim ananu As Boolean
+		Dim diametre_ok As Boolean
 		If textpa.Text = "" Then
 			pa = 0
 		Else
@@ -425,10 +426,10 @@ Public Class frmGeom
 		Ha = Ha / 1000
 		' The check runs only when a diameter and both column sides are given, so it is skipped
 		' for walls.
-		If Ha <> 0 And pa <> 0 And pb <> 0 Then Call Verification_barre(Ha, ananu)
-		' ananu keeps its earlier value when no check was run. That value is also reused for the
-		' wall bar check below.
-		If ananu = False Then textha.Focus()
+		If Ha <> 0 And pa <> 0 And pb <> 0 Then Call Verification_barre(Ha, diametre_ok)
+		' diametre_ok keeps its earlier value when no check was run. That value is also reused for
+		' the wall bar check below.
+		If diametre_ok = False Then textha.Focus()
 		
 		' An empty box is written back as "0" before conversion, because CSng("") raises an error
 		' instead of returning zero.
@@ -439,8 +440,8 @@ Public Class frmGeom
 		If TextHavoile.Text = "" Then TextHavoile.Text = "0"
 		HAvoile = CSng(TextHavoile.Text)
 		HAvoile = HAvoile / 1000
-		If HAvoile <> 0 Then Call Verification_barre(HAvoile, ananu)
-		If ananu = False Then TextHavoile.Focus()
+		If HAvoile <> 0 Then Call Verification_barre(HAvoile, diametre_ok)
+		If diametre_ok = False Then TextHavoile.Focus()
 		
 		If Textlcinf.Text = "" Then Textlcinf.Text = "0"
 		lcinf = CSng(Textlcinf.Text)
