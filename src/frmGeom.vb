@@ -473,7 +473,7 @@ Public Class frmGeom
 				Exit Sub
 			End If
 		Next n
-		msg = "Recommencez , la valeur rentrée ne" & Chr(13) & Chr(10) & " correspond pas à un diamètre de barre ! "
+		msg = "Recommencez , la valeur rentrée ne" & vbCrLf & " correspond pas à un diamètre de barre ! "
 		MsgBox(msg, MsgBoxStyle.Critical)
 		Verif_HA = False
 		refus = True
