@@ -33,9 +33,9 @@ Module Lecture
                 ligne = fichier.ReadLine
 
                 If ligne <> "" Then
-                    ' section is 0 between sections, so the line must be a section name or a comment.
-                    ' Values 1 to 4 select Hypothese, Geometrie, Charges and Sol. Sections may
-                    ' come in any order, and a repeated section overwrites the earlier values.
+                    ' section is 0 between sections, so the line must be a section name or a
+                    ' comment. Values 1 to 4 select Hypothese, Geometrie, Charges and Sol. Sections
+                    ' may come in any order, and a repeated section overwrites the earlier values.
                     Select Case section
                         Case 0
                             Call Donnees(ligne, section, Donnee_OK)
@@ -46,9 +46,9 @@ Module Lecture
                             End If
                         Case 1
                             ' Each reader takes the row counter n_ligne and the section number,
-                            ' and moves to the next row. After
-                            ' its last row it sets the row back to 1 and the section to 0, so the
-                            ' next non-blank line must name a section.
+                            ' and moves to the next row. After its last row it sets the row back
+                            ' to 1 and the section to 0, so the next non-blank line must name a
+                            ' section.
                             Call Hypo(ligne, n_ligne, section)
                         Case 2
                             Call Geometrie(ligne, n_ligne, section)
